@@ -1489,4 +1489,11 @@ Module CoeffCom
         Next i
     End Sub
 
+    ' Placeholders until the data-file issue writes them.
+    Sub DfileInput(ByVal fm As String)
+    End Sub
+
+    Sub DfileOut(ByVal fm As String, ByVal fw As String)
+    End Sub
+
 End Module

@@ -108,7 +108,7 @@ Public Class Succsmenu
       ' JTo is set before the form is created, so the new form sees it from construction on. Both
       ' graph menu entries share this handler.
       CoeffCom.JTo = 7
-      Dim SPO As System.Windows.Forms.Form = New SuccsPost
+      Dim SPO As System.Windows.Forms.Form = New SuccsPost1
       SPO.Show()
    End Sub
 
