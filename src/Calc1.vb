@@ -70,8 +70,12 @@ Public Class Calc1
             End If
 
             ' Sites 0 to 7 read hourly tables from THfile. Later sites build their hours from a
-            ' daily low, a daily high and a profile in MMfile.
-            If (Nregn <= 7) Then
+            ' daily low, a daily high and a profile in MMfile. Calc0 takes its date and weather
+            ' from its panel.
+            If TypeOf Me Is Calc0 Then
+                JTo = 0
+                CType(Me, Calc0).StorePanel()
+            ElseIf (Nregn <= 7) Then
                 Dim K, j As Integer
                 FileOpen(flnum, THfile, OpenMode.Input)
                 For j = 1 To 25

@@ -1072,14 +1072,14 @@ Module CoeffCom
                 If T < 0 Then AL(mm) = -AL(mm)
 
                 ' -------------------Dn,Shの求め方----------------------------------2006.4.22修正
-                If JTo <= 1 Then
+                If JTo = 1 Or (JTo = 0 And Jsl = 1) Then
 
                     'テーブル補正
                     AOOB = Peam
 
-                    ' Dn and Sh are computed here from Peam only when JTo <= 1. Otherwise the
-                    ' hourly values read by Tfileinput are kept, except below the horizon,
-                    ' where they are zeroed.
+                    ' Dn and Sh are computed here from Peam for JTo = 1, and for JTo = 0 when Jsl
+                    ' = 1. Otherwise the hourly values of the weather file or of Calc0's panel are
+                    ' kept, except below the horizon, where they are zeroed.
                     If AOOB > 0 Then
                         Sh(mm) = 1366 / Math.Pow(r1, 2) * (0.66 - 0.32 * Sinh) * (0.5 + (0.4 - 0.3 * AOOB) * Sinh) * Sinh * (1.0 - Math.Pow(AOOB, (1 / Sinh)))
                     Else
