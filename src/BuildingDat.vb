@@ -570,7 +570,6 @@ Public Class BuildingDat
     End Sub
     Private Sub earthdatset()
         Dim i, kn1 As Integer
-        kn1 = DataGridView3.Item(3, 1).RowIndex
         i = 0
         ' Same rule as the direction grid: rows are read until the first empty ground-room name,
         ' and Ngn is set to that count.
@@ -584,7 +583,7 @@ Public Class BuildingDat
 
             Depth(i + 1) = Val(DataGridView3.Item(4, i).Value)
             Shtr(i + 1) = Val(DataGridView3.Item(5, i).Value)
-            kn1 = DataGridView3.Item(3, 1).RowIndex
+            kn1 = Array.IndexOf(soily, Soil(i + 1))
 
             Rmd(i + 1) = PCond(kn1 + 9)
             Spe(i + 1) = PSpec(kn1 + 9)

@@ -1445,9 +1445,9 @@ Module CoeffCom
                     Etmp(m) = (TmpC(m) - TmpD(m)) / 2 * c_c * Math.Exp(-Zn * bmm) * Math.Cos(r * tzg - (amm + Zn * bmm)) + tmmc
                     Ftmp(m) = (TmpA(Nregn) - TmpB(Nregn)) / 2 * c_c * Math.Exp(-Zn * bmm) * Math.Cos(r * tzg - (amm + Zn * bmm)) + tmmd
                     If j = 1 Then
-                        Etmp(m) = 6.15 + 0.018 * Shtr(m) + 0.59 * Etmp(m) + 0.15 * Ftmp(m)
+                        Etmp(m) = 6.15 + 0.018 * Shtr(k) + 0.59 * Etmp(m) + 0.15 * Ftmp(m)
                     Else
-                        Etmp(m) = 4.42 + 0.18 * Shtr(m) + 0.43 * Etmp(m) + 0.36 * Ftmp(m)
+                        Etmp(m) = 4.42 + 0.18 * Shtr(k) + 0.43 * Etmp(m) + 0.36 * Ftmp(m)
                     End If
                 Else
                     Etmp(m) = (TmpC(m) - TmpD(m)) / 2 * c_c * Math.Exp(-Zn * bmm) * Math.Cos(r * tzg - (amm + Zn * bmm)) + tmmc
@@ -1461,10 +1461,10 @@ Module CoeffCom
                         ' Zn is a divisor below, so Depth(k) = 1.0 divides by zero. Math.Log
                         ' also needs Etmp(m) > 0.
                         Zn = Depth(k) - 1.0   ''「一階床での設定を除く、地下は一階床より０.５ｍ下となるので」
-                        If Shtr(m) = 0 Then
+                        If Shtr(k) = 0 Then
                             Etmp(m) = 20.5 + 13.7 * Math.Log(Etmp(m)) + 0.319 * Ftmp(m) / Zn - (316 / Zn / Etmp(m)) + 0.01 * (Etmp(m) ^ 2) / Zn
                         Else
-                            Etmp(m) = 20.9 + 0.078 * Etmp(m) * Ftmp(m) - (492 / Zn / Etmp(m)) + 1.58 * Ftmp(m) / (Zn ^ 2) + 0.0356 * Etmp(m) / (Shtr(m) ^ 2)
+                            Etmp(m) = 20.9 + 0.078 * Etmp(m) * Ftmp(m) - (492 / Zn / Etmp(m)) + 1.58 * Ftmp(m) / (Zn ^ 2) + 0.0356 * Etmp(m) / (Shtr(k) ^ 2)
                         End If
                     End If
                 End If

@@ -242,12 +242,13 @@ Public Class SuccsCal3
                 strMessage = "本計算を実行しますか?"
                 strtitle = "問い合わせメッセージ"
                 intReturn = MsgBox(strMessage, MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, strtitle)
-                ' Cancel opens the menu and hides this form.
+                ' Cancel opens the menu, hides this form and stops the run.
                 If intReturn = vbCancel Then
                     Dim formx As Form
                     formx = New Succsmenu
                     formx.Show()
                     Me.Hide()
+                    Exit Sub
                 End If
             End If
 
@@ -1881,15 +1882,15 @@ Public Class SuccsCal3
                         ' Nrh counts the rooms whose humidity is solved. It must be set before
                         ' HumidCalc, because it fixes the size of the moisture system.
                         CoeffCom.Nrh = 0
-                        For i = 1 To CoeffCom.Nsitu Step 1
+                        For k = 1 To CoeffCom.Nsitu Step 1
                             ' Floating rooms with outdoor-air cooling always get their humidity
                             ' solved.
-                            If idr(i) = 1 And sign(i) = "外気冷房" Then
+                            If idr(k) = 1 And sign(k) = "外気冷房" Then
                                 'ケース１，２で外気冷房あり
-                                CoeffCom.Jch(i) = 1
+                                CoeffCom.Jch(k) = 1
                             End If
-                            If CoeffCom.Jch(i) = 1 Then CoeffCom.Nrh = CoeffCom.Nrh + 1
-                        Next i
+                            If CoeffCom.Jch(k) = 1 Then CoeffCom.Nrh = CoeffCom.Nrh + 1
+                        Next k
                         If CoeffCom.Nrh > 0 Then
                             TransAbs()
                             HumidCalc()

@@ -520,14 +520,14 @@ Public Class SuccsPost2
             GR.DrawString(" 20", fnt, Brushes.Black, 120, 435)
             GR.DrawString("  0", fnt, Brushes.Black, 120, 475)
         End If
-        If Jhc = 3 And J6 = "" Then
+        If (Jhc = 3 And J6 = "") Or J6 = "中温" Then
             GR.DrawString("  5", fnt, Brushes.Black, 120, 235)
             GR.DrawString(" 10", fnt, Brushes.Black, 120, 195)
             GR.DrawString(" 15", fnt, Brushes.Black, 120, 155)
             GR.DrawString(" 20", fnt, Brushes.Black, 120, 115)
             GR.DrawString(" 25", fnt, Brushes.Black, 120, 75)
             GR.DrawString(" 30", fnt, Brushes.Black, 120, 35)
-        ElseIf Jhc = 2 And J6 = "" Then
+        ElseIf (Jhc = 2 And J6 = "") Or J6 = "高温" Then
             GR.DrawString(" 15", fnt, Brushes.Black, 120, 235)
             GR.DrawString(" 20", fnt, Brushes.Black, 120, 195)
             GR.DrawString(" 25", fnt, Brushes.Black, 120, 155)
@@ -543,15 +543,6 @@ Public Class SuccsPost2
             GR.DrawString(" 30", fnt, Brushes.Black, 120, 35)
         End If
 
-        If J6 = "高温" Then
-
-            GR.DrawString(" 15", fnt, Brushes.Black, 120, 235)
-            GR.DrawString(" 20", fnt, Brushes.Black, 120, 195)
-            GR.DrawString(" 25", fnt, Brushes.Black, 120, 155)
-            GR.DrawString(" 30", fnt, Brushes.Black, 120, 115)
-            GR.DrawString(" 35", fnt, Brushes.Black, 120, 75)
-            GR.DrawString(" 40", fnt, Brushes.Black, 120, 35)
-        End If
         '-------------------------------------------------
         If Hasps = "期間計算" Then
             dispText = Str(m1) & "月" & Str(n1) & "日"
@@ -584,7 +575,7 @@ Public Class SuccsPost2
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Keizoku = 1
-        ' JTo picks the next calculation form. Cases 3 and 4 both open Calc6, and case 6 returns
+        ' JTo picks the next calculation form (case 4 opens Calc6), and case 6 returns
         ' to the menu without continuing.
         Select Case JTo
             Case 0
@@ -597,7 +588,7 @@ Public Class SuccsPost2
                 Dim newForm As Form = New Calc2
                 newForm.Show()
             Case 3
-                Dim newForm As Form = New Calc6
+                Dim newForm As Form = New Calc3
                 newForm.Show()
             Case 4
                 Dim newForm As Form = New Calc6
@@ -925,8 +916,10 @@ Public Class SuccsPost2
                     For j = 1 To Nsitu
                         Input(fn, RLW(j, n))
                     Next j
+                    tSol(n) = 0
                     For j = 1 To Nsitu
                         Input(fn, Solr(j, n))
+                        tSol(n) = tSol(n) + Solr(j, n)
                     Next j
                     tRSH(n) = 0
                     For j = 1 To Nsitu
@@ -938,14 +931,10 @@ Public Class SuccsPost2
                         Input(fn, RLH(j, n))
                         tRLH(n) = tRLH(n) + RLH(j, n)
                     Next j
-                    ' When Jex is 0 these four fields are not read, so the file must not contain
-                    ' them in that case.
-                    If Jex >= 1 Then     '-----------------------------2011/9/14
-                        Input(fn, OSH(n))
-                        Input(fn, OLH(n))
-                        Input(fn, tSol(n))
-                        Input(fn, tSW(n))
-                    End If        '-----------------------------2011/9/14変更
+                    Input(fn, OSH(n))
+                    Input(fn, OLH(n))
+                    Input(fn, tSl(n))
+                    Input(fn, tSW(n))
                 Next n            '24 End
                 CP(0) = Cm(0, 24)
 
