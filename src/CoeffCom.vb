@@ -63,7 +63,7 @@ Module CoeffCom
     Public THfile As String = "../../Calcdat\時刻温湿度.txt"
     Public MMfile As String = "../../Calcdat\最低最高.txt"
     Public Gnfile As String = "../../Calcdat\窓コード.txt"
-    Public Walltest As String = "../../calcdat\Walltest.txt"
+    Public Walltest As String = "../../Calcdat\Walltest.txt"
     Public Coex(10), Rmd(10), Spe(10) As Single
     Public Direct(15) As String
     Public Av(15), Sita(15) As Single
