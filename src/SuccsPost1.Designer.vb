@@ -84,7 +84,7 @@ Partial Class SuccsPost1
         '
         Me.CheckedListBox1.CheckOnClick = True
         Me.CheckedListBox1.FormattingEnabled = True
-        Me.CheckedListBox1.Location = New System.Drawing.Point(20, 95)
+        Me.CheckedListBox1.Location = New System.Drawing.Point(20, 100)
         Me.CheckedListBox1.Name = "CheckedListBox1"
         Me.CheckedListBox1.Size = New System.Drawing.Size(200, 184)
         Me.CheckedListBox1.TabIndex = 3
@@ -102,7 +102,7 @@ Partial Class SuccsPost1
         '
         Me.CheckedListBox2.CheckOnClick = True
         Me.CheckedListBox2.FormattingEnabled = True
-        Me.CheckedListBox2.Location = New System.Drawing.Point(240, 95)
+        Me.CheckedListBox2.Location = New System.Drawing.Point(240, 100)
         Me.CheckedListBox2.Name = "CheckedListBox2"
         Me.CheckedListBox2.Size = New System.Drawing.Size(200, 184)
         Me.CheckedListBox2.TabIndex = 5
