@@ -45,11 +45,12 @@ Partial Class windowCalc
         '
         'DataGridView1
         '
-        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView1.ColumnHeadersHeight = 40
+        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         Me.DataGridView1.Location = New System.Drawing.Point(30, 50)
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.RowTemplate.Height = 21
-        Me.DataGridView1.Size = New System.Drawing.Size(960, 400)
+        Me.DataGridView1.Size = New System.Drawing.Size(980, 400)
         Me.DataGridView1.TabIndex = 1
         '
         'Button1
@@ -77,7 +78,7 @@ Partial Class windowCalc
         'windowCalc
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(7, 15)
-        Me.ClientSize = New System.Drawing.Size(1020, 510)
+        Me.ClientSize = New System.Drawing.Size(1040, 510)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.DataGridView1)

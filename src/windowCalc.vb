@@ -88,9 +88,11 @@ Public Class windowCalc
     End Sub
 
     Private Sub windowCalc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Headers() As String = {"番号", "窓種類", "ガラス熱貫流率 W/m2K", "ガラス日射熱取得率", _
-            "枠番号", "枠種類", "枠熱貫流率 W/m2K", "ガラス面積率", "窓熱貫流率 W/m2K", "窓日射熱取得率"}
-        Dim Widths() As Integer = {45, 210, 85, 85, 55, 70, 85, 75, 85, 85}
+        Dim Enter As String = ControlChars.CrLf
+        Dim Headers() As String = {"番号", "窓種類", "ガラス熱貫流率" & Enter & "W/m2K", _
+            "ガラス日射" & Enter & "熱取得率", "枠番号", "枠種類", "枠熱貫流率" & Enter & "W/m2K", _
+            "ガラス" & Enter & "面積率", "窓熱貫流率" & Enter & "W/m2K", "窓日射" & Enter & "熱取得率"}
+        Dim Widths() As Integer = {45, 200, 100, 80, 55, 70, 85, 65, 85, 80}
         With Me.DataGridView1
             .Columns.Clear()
             .RowsDefaultCellStyle.BackColor = Color.Empty
@@ -104,7 +106,8 @@ Public Class windowCalc
                 .Columns(i).HeaderCell.Style.ForeColor = Color.Black
                 .Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                 .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                .Columns(i).DefaultCellStyle.Font = New Font("MS UI Gothic", 9.5F)
+                ' The cells keep the default font: under Mono, MS UI Gothic cells show no Japanese.
+                .Columns(i).DefaultCellStyle.Font = New Font(Control.DefaultFont, FontStyle.Regular)
                 .Columns(i).DefaultCellStyle.ForeColor = Color.Black
                 .Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
             Next
