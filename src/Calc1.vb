@@ -142,8 +142,6 @@ Public Class Calc1
                 FileClose(flnum)
             End If
             Peam = Val(TextBox7.Text)
-            ' JTo is set to 1 at the top of this block, so Solar always runs here.
-            If (JTo <= 5) Then Solar(m11, n11) '日射計算サブルーチン
             If ((Ngn > 0) And Keizoku = 0) Then
                 Dim J, k As Integer
                 m = 0
@@ -231,6 +229,10 @@ Public Class Calc1
             If Keizoku = 0 Then
                 PreCalc()
             End If
+            ' PreCalc reads Albe, so the chosen albedo and Solar come after it. JTo is set to 1
+            ' at the top of this block, so Solar always runs here.
+            Alb = Albe(ComboBox3.SelectedIndex)
+            If (JTo <= 5) Then Solar(m11, n11) '日射計算サブルーチン
             Fx = "Succs.tmp"
             ' Succs.tmp is a relative path, so it is written in the current directory. WriteLine
             ' writes the four values comma-separated, with strings in quotes.

@@ -174,7 +174,6 @@ Public Class Calc2
 
             FileClose(fn1)
 
-            If JTo <= 5 Then Call Solar(m11, n11)
 
 
             If Ngn > 0 And Keizoku = 0 Then
@@ -195,7 +194,7 @@ Public Class Calc2
                 Call GroundTemp(m11, n11)
             End If
 
-            If Ngn > 0 Then
+            If Ngn > 0 And Keizoku = 0 Then
 
                 m = 0
                 For i = 0 To Ngn - 1
@@ -288,6 +287,9 @@ Public Class Calc2
 
             J2 = "放熱"
             If Keizoku = 0 Then Call PreCalc()
+            ' PreCalc reads Albe, so the chosen albedo and Solar come after it.
+            Alb = Albe(ComboBox3.SelectedIndex)
+            If JTo <= 5 Then Call Solar(m11, n11)
 
             Fx = "Succs.tmp"
             ' fn1 can be reused here because the weather file was closed above.
@@ -711,6 +713,7 @@ Public Class Calc2
                 CheckedListBox1.SetItemCheckState(2, System.Windows.Forms.CheckState.Checked)
 
         End Select
+        kzz = CheckedListBox1.SelectedIndex
 
     End Sub
 

@@ -91,7 +91,6 @@ Public Class Calc3
         'CheckedListBox4 に アイテムが二つ、EA気象データとOrangeが存在する。アイテム配列の先頭インデックスは０
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         hh = CheckedListBox4.SelectedIndex
-        hh = -1 * hh
 
         Select Case hh
 
@@ -136,6 +135,7 @@ Public Class Calc3
 
         Bzfile = "../../hasH-Data/" & a
 
+        ic = 0
         If (File.Exists(Bzfile) = True) Then
 
         Else
@@ -206,9 +206,6 @@ Public Class Calc3
             Next
 
             FileClose(fileNo)
-            If CoeffCom.JTo <= 5 Then
-                CoeffCom.Solar(CoeffCom.m11, CoeffCom.n11)
-            End If
 
             ' Runs only on a fresh start. Each grid row is copied into two consecutive TmpC and
             ' TmpD slots, so Ngn rows fill indices 1 to 2·Ngn. The grid built by Button3 has 6
@@ -238,6 +235,7 @@ Public Class Calc3
                 Dim f3 As System.Windows.Forms.Form = New Succsmenu()    '90.80.70
                 f3.Show()
                 Me.Close()
+                Exit Sub
             End If
 
             ' SelectedIndex 0 to 2 gives kz 1 to 3. With no selection, kz is 0.
@@ -306,6 +304,11 @@ Public Class Calc3
             CoeffCom.J2 = "放熱"
             ' PreCalc runs only on a fresh start; a continued run keeps its earlier state.
             If CoeffCom.Keizoku = 0 Then CoeffCom.PreCalc()
+            ' PreCalc reads Albe, so the chosen albedo and Solar come after it.
+            CoeffCom.Alb = CoeffCom.Albe(ComboBox3.SelectedIndex)
+            If CoeffCom.JTo <= 5 Then
+                CoeffCom.Solar(CoeffCom.m11, CoeffCom.n11)
+            End If
 
             Fx = "Succs.tmp"
 
@@ -692,6 +695,7 @@ Public Class Calc3
                 CheckedListBox2.SetItemCheckState(2, CheckState.Checked)
 
         End Select
+        CoeffCom.kzz = CheckedListBox2.SelectedIndex
 
     End Sub
 

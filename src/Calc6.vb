@@ -189,6 +189,7 @@ Public Class Calc6
             If ans = 0 Then
                 mm1 = Val(TextBox7.Text)
                 nn1 = Val(TextBox8.Text)
+                m11 = mm1 : n11 = nn1
                 mm2 = Val(TextBox9.Text)
                 nn2 = Val(TextBox10.Text)
                 MsHeating = Val(TextBox11.Text)    '暖房始
@@ -211,7 +212,7 @@ Public Class Calc6
                 J2 = "放熱"
                 Hasps = "期間計算"
 
-                If Ngn > 0 Then
+                If Ngn > 0 And Keizoku = 0 Then
                     m = 0
                     ' Each grid row is stored twice, so row p fills slots 2p+1 and 2p+2. With Ngn
                     ' = 2, rows 0 and 1 fill slots 1–4 and m ends at 4.
@@ -229,6 +230,7 @@ Public Class Calc6
                 If Keizoku = 0 Then
                     PreCalc()
                 End If
+                Alb = Albe(ComboBox3.SelectedIndex)   ' Albe is read by PreCalc
                 Dim form2 As New SuccsCal3
                 form2.Show()
                 Me.Close()
@@ -276,8 +278,8 @@ Public Class Calc6
         CheckedListBox2.Items.Add("平日+土曜+日曜ﾓｰﾄﾞ")
         If Keizoku = 1 Then
             TextBox1.Text = Fm
+            FileName(Fm, fb)              'データファイル名
             If Fm <> "" And Fy = "" Then
-                FileName(Fm, fb)              'データファイル名
                 Fy = fb & ".csv"
             End If
             TextBox2.Text = Fy
