@@ -242,12 +242,12 @@ Public Class SuccsCal3
                 strMessage = "本計算を実行しますか?"
                 strtitle = "問い合わせメッセージ"
                 intReturn = MsgBox(strMessage, MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, strtitle)
-                ' Cancel opens the menu, hides this form and stops the run.
+                ' Cancel opens the menu, closes this form and stops the run.
                 If intReturn = vbCancel Then
                     Dim formx As Form
                     formx = New Succsmenu
                     formx.Show()
-                    Me.Hide()
+                    Me.Close()
                     Exit Sub
                 End If
             End If
