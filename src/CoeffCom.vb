@@ -1489,11 +1489,256 @@ Module CoeffCom
         Next i
     End Sub
 
-    ' Placeholders until the data-file issue writes them.
+    ''' <summary>
+    ''' Reads the layout DfileOut writes, field for field; each dummy read skips a label or an
+    ''' hour number. dummy7 is set so the data screens show the loaded values.
+    ''' </summary>
     Sub DfileInput(ByVal fm As String)
+
+        Dim m, k, r, h As Integer
+        Dim Fxa As Integer
+        Fxa = FreeFile()
+        FileOpen(Fxa, fm, OpenMode.Input)
+        Input(Fxa, dummy)
+        Input(Fxa, Bldg)
+        Input(Fxa, dummy)
+        Input(Fxa, Nsitu)
+        Input(Fxa, dummy)
+        Input(Fxa, tSf)
+        Input(Fxa, dummy)
+        Input(Fxa, Jclas)
+        Input(Fxa, JBldg)
+        Input(Fxa, Jex)
+        Input(Fxa, dummy)
+        Input(Fxa, Ndc)
+        For m = 1 To Ndc
+            Input(Fxa, Direct(m))
+            Input(Fxa, Av(m))
+            Input(Fxa, Sita(m))
+        Next m
+        Input(Fxa, dummy)
+        For m = 0 To Nsitu
+            Input(Fxa, RN(m))
+        Next m
+        Input(Fxa, dummy)
+        Input(Fxa, Ngn)
+        For m = 1 To Ngn
+            Input(Fxa, Ground(m))
+            Input(Fxa, Ichi(m))
+            Input(Fxa, Soil(m))
+            Input(Fxa, Depth(m))
+            Input(Fxa, Shtr(m))
+            Input(Fxa, Rmd(m))
+            Input(Fxa, Spe(m))
+        Next m
+        For r = 1 To Nsitu
+            Input(Fxa, dummy)
+            Input(Fxa, dummy)
+            Input(Fxa, dummy)
+            Input(Fxa, dummy)
+            Input(Fxa, Sf(r))
+            Input(Fxa, Hc(r))
+            Input(Fxa, QQ(r))
+            Input(Fxa, mpm(r))
+            Input(Fxa, mam(r))
+            Input(Fxa, dummy)
+            Input(Fxa, Nwindow(r))
+            For k = 1 To Nwindow(r)
+                For m = 1 To 17
+                    Input(Fxa, Dwindow(r, m, k))
+                Next m
+            Next k
+            Input(Fxa, dummy)
+            Input(Fxa, Nwall(r))
+            For k = 1 To Nwall(r)
+                For m = 1 To 6
+                    Input(Fxa, Dwall(r, m, k))
+                Next m
+            Next k
+            Input(Fxa, dummy)
+            Input(Fxa, Npart(r))
+            For k = 1 To Npart(r)
+                For m = 1 To 5
+                    Input(Fxa, Dpart(r, m, k))
+                Next m
+            Next k
+            Input(Fxa, dummy)
+            Input(Fxa, JTs(r))
+            Input(Fxa, JHs(r))
+            Input(Fxa, dummy)
+            For h = 1 To 24
+                Input(Fxa, dummy)
+                For m = 1 To 6
+                    Input(Fxa, Temp(r, m, h))
+                Next m
+            Next h
+            Input(Fxa, dummy)
+            For h = 1 To 24
+                Input(Fxa, dummy)
+                For m = 1 To 6
+                    Input(Fxa, RHum(r, m, h))
+                Next m
+            Next h
+            Input(Fxa, dummy)
+            Input(Fxa, Light(r))
+            Input(Fxa, Ratio(r))
+            Input(Fxa, Klight(r))
+            Input(Fxa, Human(r))
+            Input(Fxa, Kwork(r))
+            Input(Fxa, Wsensi(r))
+            Input(Fxa, dummy)
+            For h = 1 To 24
+                Input(Fxa, dummy)
+                For m = 1 To 3
+                    Input(Fxa, Dlight(r, m, h))
+                Next m
+                For m = 1 To 3
+                    Input(Fxa, Dhuman(r, m, h))
+                Next m
+                For m = 1 To 3
+                    Input(Fxa, Dapara(r, m, h))
+                Next m
+            Next h
+            Input(Fxa, dummy)
+            For h = 0 To 24
+                Input(Fxa, dummy)
+                For m = 1 To 15
+                    Input(Fxa, DVent(r, m, h))
+                Next m
+            Next h
+        Next r
+        FileClose(Fxa)
+        dummy7 = fm
     End Sub
 
+    ''' <summary>
+    ''' Writes the building to fm (a label before each group, one table row a line) and to fw
+    ''' the wall records its rooms use, taken from the library Wnfile. Strings go out with
+    ''' &amp; "" because an empty grid cell leaves Nothing, which Mono's Write puts out as
+    ''' "#ERROR 448#".
+    ''' </summary>
     Sub DfileOut(ByVal fm As String, ByVal fw As String)
+
+        Dim m, k, r, h, Ncd As Integer
+        Dim Nlib(200) As Integer
+        Dim Fxa As Integer
+        Dim msg As String = ""
+        Fxa = FreeFile()
+        FileOpen(Fxa, fm, OpenMode.Output)
+        WriteLine(Fxa, "建物名称", Bldg & "")
+        WriteLine(Fxa, "室数", Nsitu)
+        WriteLine(Fxa, "延べ床面積", tSf)
+        WriteLine(Fxa, "入力種別", Jclas, JBldg, Jex)
+        WriteLine(Fxa, "方位数", Ndc)
+        For m = 1 To Ndc
+            WriteLine(Fxa, Direct(m) & "", Av(m), Sita(m))
+        Next m
+        Write(Fxa, "室名称")
+        For m = 0 To Nsitu - 1
+            Write(Fxa, RN(m) & "")
+        Next m
+        WriteLine(Fxa, RN(Nsitu) & "")
+        WriteLine(Fxa, "接地数", Ngn)
+        For m = 1 To Ngn
+            WriteLine(Fxa, Ground(m) & "", Ichi(m) & "", Soil(m) & "", Depth(m), Shtr(m), Rmd(m), Spe(m))
+        Next m
+        For r = 1 To Nsitu
+            WriteLine(Fxa, "室番号", r, RN(r) & "")
+            WriteLine(Fxa, "床面積・天井高・熱容量・切替時刻", Sf(r), Hc(r), QQ(r), mpm(r), mam(r))
+            WriteLine(Fxa, "窓数", Nwindow(r))
+            For k = 1 To Nwindow(r)
+                For m = 1 To 16
+                    Write(Fxa, Dwindow(r, m, k) & "")
+                Next m
+                WriteLine(Fxa, Dwindow(r, 17, k) & "")
+            Next k
+            WriteLine(Fxa, "壁数", Nwall(r))
+            For k = 1 To Nwall(r)
+                For m = 1 To 5
+                    Write(Fxa, Dwall(r, m, k) & "")
+                Next m
+                WriteLine(Fxa, Dwall(r, 6, k) & "")
+            Next k
+            WriteLine(Fxa, "間仕切数", Npart(r))
+            For k = 1 To Npart(r)
+                For m = 1 To 4
+                    Write(Fxa, Dpart(r, m, k) & "")
+                Next m
+                WriteLine(Fxa, Dpart(r, 5, k) & "")
+            Next k
+            WriteLine(Fxa, "空調種別", JTs(r), JHs(r))
+            WriteLine(Fxa, "設定温度(時刻,第一～第六)")
+            For h = 1 To 24
+                WriteLine(Fxa, h, Temp(r, 1, h), Temp(r, 2, h), Temp(r, 3, h), Temp(r, 4, h), Temp(r, 5, h), Temp(r, 6, h))
+            Next h
+            WriteLine(Fxa, "設定湿度(時刻,第一～第六)")
+            For h = 1 To 24
+                WriteLine(Fxa, h, RHum(r, 1, h), RHum(r, 2, h), RHum(r, 3, h), RHum(r, 4, h), RHum(r, 5, h), RHum(r, 6, h))
+            Next h
+            WriteLine(Fxa, "照明・人体・機器", Light(r), Ratio(r), Klight(r), Human(r), Kwork(r), Wsensi(r))
+            WriteLine(Fxa, "発熱(時刻,照明1～3,人体1～3,機器1～3)")
+            For h = 1 To 24
+                WriteLine(Fxa, h, Dlight(r, 1, h), Dlight(r, 2, h), Dlight(r, 3, h), Dhuman(r, 1, h), Dhuman(r, 2, h), Dhuman(r, 3, h), Dapara(r, 1, h), Dapara(r, 2, h), Dapara(r, 3, h))
+            Next h
+            WriteLine(Fxa, "換気(時刻,1～15)")
+            For h = 0 To 24
+                Write(Fxa, h)
+                For m = 1 To 14
+                    Write(Fxa, DVent(r, m, h) & "")
+                Next m
+                WriteLine(Fxa, DVent(r, 15, h) & "")
+            Next h
+        Next r
+        FileClose(Fxa)
+
+        ' Nlib marks the codes the library holds.
+        If Dir(Wnfile) <> "" Then
+            FileOpen(Fxa, Wnfile, OpenMode.Input)
+            Do While Not EOF(Fxa)
+                Input(Fxa, Ncd)
+                For m = 0 To 10
+                    Input(Fxa, IDname(Ncd, 0, m))
+                    Input(Fxa, WDname(Ncd, m))
+                    Input(Fxa, IDname(Ncd, 1, m))
+                Next m
+                For m = 0 To 10
+                    Input(Fxa, WDkato(Ncd, 0, m))
+                    Input(Fxa, WDkato(Ncd, 1, m))
+                    Input(Fxa, WDkato(Ncd, 2, m))
+                    Input(Fxa, WDkato(Ncd, 3, m))
+                Next m
+                Nlib(Ncd) = 1
+            Loop
+            FileClose(Fxa)
+        End If
+        If Dir(fw) <> "" Then Kill(fw)
+        ' Val stops at a "-n" suffix, so "12-1" gives code 12.
+        For r = 1 To Nsitu
+            For k = 1 To Nwindow(r)
+                WallCopy(Val(Dwindow(r, 6, k)), Nlib, fw, msg)
+            Next k
+            For k = 1 To Nwall(r)
+                WallCopy(Val(Dwall(r, 2, k)), Nlib, fw, msg)
+            Next k
+            For k = 1 To Npart(r)
+                WallCopy(Val(Dpart(r, 2, k)), Nlib, fw, msg)
+            Next k
+        Next r
+        If msg <> "" Then
+            MsgBox("壁コード" & msg & " が壁コード.txtにありません！", MsgBoxStyle.OkOnly, "壁データエラー")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Appends the library record of code Ncd to fw (once), or adds a code the library lacks
+    ''' to the list msg.
+    ''' </summary>
+    Private Sub WallCopy(ByVal Ncd As Integer, ByVal Nlib() As Integer, ByVal fw As String, ByRef msg As String)
+        If Nlib(Ncd) = 1 Then
+            InputWallData(Ncd, fw)
+        ElseIf InStr(msg & " ", " " & Ncd & " ") = 0 Then
+            msg = msg & " " & Ncd
+        End If
     End Sub
 
 End Module

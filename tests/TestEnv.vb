@@ -14,11 +14,14 @@ Public Module TestEnv
     Public Sub Answering(ByVal action As Action, Optional ByVal cancel As Boolean = False)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   If Not f.Modal Then Continue For
-                                   If cancel OrElse f.AcceptButton Is Nothing Then f.DialogResult = DialogResult.Cancel Else f.AcceptButton.PerformClick()
-                                   Exit For
+                               ' The last modal one is on top (a file dialog's create/overwrite prompt). The
+                               ' press is posted: Mono's timer does not tick again inside its own Tick.
+                               Dim f As Form = Nothing
+                               For Each o As Form In Application.OpenForms
+                                   If o.Modal Then f = o
                                Next
+                               If f Is Nothing Then Return
+                               If cancel OrElse f.AcceptButton Is Nothing Then f.DialogResult = DialogResult.Cancel Else f.BeginInvoke(New Action(AddressOf f.AcceptButton.PerformClick))
                            End Sub
         t.Start()
         Try
