@@ -2,6 +2,8 @@ Imports System.IO
 
 Public Class Calc6
     Dim fb As String
+    ' JTo and the weather file ({0} = the place) of this form; Calc7 sets its own.
+    Protected JT As Integer = 4, Wfile As String = "../../has-Data\{0}.has"
     Dim dummy, dummy1, dummy2, dummy3 As String          'データ取り込み用ダミー変数
     Dim i, m As Integer
     Private Structure test
@@ -150,7 +152,7 @@ Public Class Calc6
         Dim ck As Integer
         Dim ans As Integer
         If ck = 0 Then
-            JTo = 4
+            JTo = JT
             Title = TextBox3.Text
             nissu = Val(TextBox4.Text)
             With ComboBox1
@@ -176,7 +178,7 @@ Public Class Calc6
             rLong = Val(TextBox6.Text)
             ' This path is relative to the working directory. The weather file is named after the
             ' selected location.
-            Dim uriage2 As String = "../../has-Data\" & Regn & ".has"
+            Dim uriage2 As String = String.Format(Wfile, Regn)
             Dim filePath2 As String = uriage2
             If System.IO.File.Exists(filePath2) Then
                 System.Windows.Forms.MessageBox.Show("ファイル[" & filePath2 & "]は存在します。計算はOKです")
