@@ -272,7 +272,7 @@ Public Class Calc6
     End Sub
 
     Private Sub Calc3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim i As Integer
+        Dim i As Integer, fy0 As String = Fy
         Dim k As Integer = FreeFile()   ' Get unused file number.
         CheckedListBox2.Items.Clear()
         CheckedListBox2.Items.Add("全平日ﾓｰﾄﾞ")
@@ -346,6 +346,7 @@ Public Class Calc6
             CheckedListBox1.SelectedIndex = 0
             CheckedListBox2.SelectedIndex = 1
             CheckedListBox3.SelectedIndex = 0
+            Fy = fy0 : TextBox2.Text = Fy   ' the selections above rebuilt Fy; keep the first run's file
         End If
         J7 = "時間"
         ' チェックボックスをチェック状態にする
