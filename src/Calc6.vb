@@ -327,7 +327,9 @@ Public Class Calc6
         If Keizoku = 1 Then
             TextBox3.Text = Title
             TextBox4.Text = nissu
-            ComboBox1.SelectedItem = dt
+            For Each s As String In ComboBox1.Items   ' the items are text, dt a number
+                If CSng(s) = dt Then ComboBox1.SelectedItem = s
+            Next
             ListBox1.SelectedItem = Regn
             TextBox5.Text = rLati
             TextBox6.Text = rLong
