@@ -189,11 +189,11 @@ Partial Class RoomDat
         '
         'Label10
         '
-        Me.Label10.AutoSize = True
         Me.Label10.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Label10.Font = New System.Drawing.Font("MS UI Gothic", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label10.Location = New System.Drawing.Point(67, 170)
+        Me.Label10.Location = New System.Drawing.Point(67, 166)
         Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(136, 24)
         Me.Label10.TabIndex = 14
         Me.Label10.Text = "窓データ"
         '

@@ -42,10 +42,11 @@ Public Class RoomDat
 
     Private Sub RoomDat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
-        Dim hdr() As String = {"番号", "方位", "窓コード", "高さ(m)", "巾(m)", "枚数", _
-            "日射受熱面コード", "隣室名", "庇出(m)", "庇巾(m)", "窓上端～庇(m)", "袖壁出(m)", _
-            "切替コード", "出力面名", "U値(W/㎡K)", "日射侵入率", "日射吸収割合", "切替時U値"}
-        Dim wd() As Integer = {40, 60, 50, 50, 50, 45, 75, 70, 55, 55, 60, 55, 50, 70, 60, 60, 60, 60}
+        ' "|" breaks a header into two lines.
+        Dim hdr() As String = {"番号", "方位", "窓|コード", "高さ|(m)", "巾|(m)", "枚数", _
+            "日射受熱|面コード", "隣室名", "庇出|(m)", "庇巾|(m)", "窓上端|～庇(m)", "袖壁出|(m)", _
+            "切替|コード", "出力|面名", "U値|(W/㎡K)", "日射|侵入率", "日射吸収|割合", "切替時|U値"}
+        Dim wd() As Integer = {40, 60, 45, 45, 45, 40, 70, 70, 45, 45, 60, 50, 45, 60, 60, 50, 60, 50}
         Dim lists(17) As List(Of String)
 
         Nrm = Nrm + 1
@@ -114,6 +115,8 @@ Public Class RoomDat
             .RowsDefaultCellStyle.BackColor = Color.Empty
             .BackgroundColor = Color.LightGray
             .AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
+            .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+            .ColumnHeadersHeight = 40
             For j = 0 To hdr.Length - 1
                 If lists(j) IsNot Nothing Then
                     ' 空白の項目を追加しておく
@@ -122,11 +125,11 @@ Public Class RoomDat
                     For Each s As String In lists(j)
                         cb.Items.Add(s)
                     Next
-                    cb.HeaderText = hdr(j)
                     .Columns.Add(cb)
                 Else
-                    .Columns.Add("col" & j.ToString, hdr(j))
+                    .Columns.Add("col" & j.ToString, "")
                 End If
+                .Columns(j).HeaderText = Replace(hdr(j), "|", vbCrLf)
                 .Columns(j).Width = wd(j)
                 .Columns(j).HeaderCell.Style.Font = New Font("MS UI Gothic", 9.5)
                 .Columns(j).HeaderCell.Style.ForeColor = Color.Black

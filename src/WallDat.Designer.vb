@@ -58,21 +58,21 @@ Partial Class WallDat
         '
         'Label2
         '
-        Me.Label2.AutoSize = True
         Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Label2.Font = New System.Drawing.Font("MS UI Gothic", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Label2.Location = New System.Drawing.Point(67, 80)
         Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(230, 24)
         Me.Label2.TabIndex = 1
         Me.Label2.Text = "外壁・屋根・接地部データ"
         '
         'Label3
         '
-        Me.Label3.AutoSize = True
         Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Label3.Font = New System.Drawing.Font("MS UI Gothic", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Label3.Location = New System.Drawing.Point(640, 80)
         Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(230, 24)
         Me.Label3.TabIndex = 2
         Me.Label3.Text = "間仕切り・内部部材データ"
         '
