@@ -186,7 +186,7 @@ Partial Class IndicialCalc
         Me.DataGridView2.ReadOnly = True
         Me.DataGridView2.RowHeadersVisible = False
         Me.DataGridView2.RowTemplate.Height = 21
-        Me.DataGridView2.Size = New System.Drawing.Size(410, 290)
+        Me.DataGridView2.Size = New System.Drawing.Size(445, 290)
         Me.DataGridView2.Name = "DataGridView2"
         Me.DataGridView2.TabIndex = 16
         '
@@ -226,7 +226,7 @@ Partial Class IndicialCalc
         'IndicialCalc
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(7, 15)
-        Me.ClientSize = New System.Drawing.Size(840, 470)
+        Me.ClientSize = New System.Drawing.Size(875, 470)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
