@@ -42,7 +42,6 @@ Public Class RoomDat
 
     Private Sub RoomDat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
-        ' "|" breaks a header into two lines.
         Dim hdr() As String = {"番号", "方位", "窓|コード", "高さ|(m)", "巾|(m)", "枚数", _
             "日射受熱|面コード", "隣室名", "庇出|(m)", "庇巾|(m)", "窓上端|～庇(m)", "袖壁出|(m)", _
             "切替|コード", "出力|面名", "U値|(W/㎡K)", "日射|侵入率", "日射吸収|割合", "切替時|U値"}
@@ -105,7 +104,8 @@ Public Class RoomDat
 
     ''' <summary>
     ''' Builds a grid as the other data screens do, with nrow fixed rows. Column 0 numbers the
-    ''' rows and is locked; a column j with lists(j) set is a dropdown of those names.
+    ''' rows and is locked; a column j with lists(j) set is a dropdown of those names. A "|" in a
+    ''' header breaks it into two lines.
     ''' </summary>
     Friend Shared Sub GridDef(ByVal dg As DataGridView, ByVal hdr() As String, ByVal wd() As Integer, ByVal nrow As Integer, ByVal lists() As List(Of String))
         Dim j As Integer

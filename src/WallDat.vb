@@ -21,7 +21,7 @@ Public Class WallDat
 
     Private Sub WallDat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
-        Dim hdr1() As String = {"番号", "方位・接地部位", "構造コード", "高さ(m)", "巾(m)", "窓番号", "出力面名"}
+        Dim hdr1() As String = {"番号", "方位・|接地部位", "構造コード", "高さ(m)", "巾(m)", "窓番号", "出力面名"}
         Dim wd1() As Integer = {40, 90, 70, 55, 55, 65, 80}
         Dim hdr2() As String = {"番号", "隣室名", "構造コード", "高さ(m)", "巾(m)", "出力面名"}
         Dim wd2() As Integer = {40, 90, 70, 55, 55, 80}
