@@ -169,4 +169,20 @@ Public Class Succsmenu
       Calc7.Show()
    End Sub
 
+   ''' <summary>
+   ''' Copies the current data file Fm beside it as Fm + ".bak", whose base name still leads to
+   ''' the same .wal.
+   ''' </summary>
+   Private Sub MenuItem3_Click(ByVal sender As System.Object, _
+                               ByVal e As System.EventArgs) _
+                               Handles MenuItem3.Click
+      If CoeffCom.Fm = "" OrElse Dir(CoeffCom.Fm) = "" Then
+         MsgBox("データファイルが読み込まれていません！", MsgBoxStyle.OkOnly, "バックアップエラー")
+         Exit Sub
+      End If
+      Dim Fb As String = CoeffCom.Fm & ".bak"
+      FileCopy(CoeffCom.Fm, Fb)
+      MsgBox(Fb & " にバックアップファイルを作成しました。", MsgBoxStyle.OkOnly, "バックアップファイル作成")
+   End Sub
+
 End Class

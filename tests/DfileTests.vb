@@ -141,4 +141,22 @@ Public Class DfileTests
             Directory.Delete(Dir, True)
         End Try
     End Sub
+
+    ' 解析データ > オプション > バックアップファイル作成 copies the data file beside it.
+    <Fact>
+    Public Sub BackupCopiesTheDataFile()
+        InExeDir()
+        Directory.CreateDirectory(Dir)
+        Dim f As New Succsmenu
+        Try
+            CoeffCom.Fm = Path.Combine(Dir, "b.dat")
+            File.WriteAllText(CoeffCom.Fm, """建物名称"",""試験棟""")
+            f.Show()
+            Answering(Sub() f.MenuItem3.PerformClick())
+            Assert.Equal(File.ReadAllText(CoeffCom.Fm), File.ReadAllText(CoeffCom.Fm & ".bak"))
+        Finally
+            f.Close()
+            Directory.Delete(Dir, True)
+        End Try
+    End Sub
 End Class
