@@ -4,7 +4,7 @@ Public Class CalcRunTests
     ' Copies the sample building to a temporary folder, so the results file lands there, opens
     ' it with the form's own file button and, after setup, presses 設定. SuccsCal3 must finish,
     ' and CfileInput must read back one block of 24 hourly rows per day.
-    Private Shared Sub Run(ByVal f As Form, ByVal openButton As Button, ByVal goButton As Button, ByVal days As Integer, ByVal setup As Action)
+    Friend Shared Sub Run(ByVal f As Form, ByVal openButton As Button, ByVal goButton As Button, ByVal days As Integer, ByVal setup As Action)
         InExeDir()
         Dim d As String = Path.Combine(Path.GetTempPath(), "calcrun")
         Directory.CreateDirectory(d)
