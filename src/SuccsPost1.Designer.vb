@@ -29,13 +29,13 @@ Partial Class SuccsPost1
         Me.Label4 = New System.Windows.Forms.Label()
         Me.CheckedListBox2 = New System.Windows.Forms.CheckedListBox()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.ListBox1 = New System.Windows.Forms.ListBox()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.ComboBox3 = New System.Windows.Forms.ComboBox()
+        Me.ListBox3 = New System.Windows.Forms.ListBox()
         Me.Label7 = New System.Windows.Forms.Label()
-        Me.ComboBox4 = New System.Windows.Forms.ComboBox()
+        Me.ListBox4 = New System.Windows.Forms.ListBox()
         Me.Label8 = New System.Windows.Forms.Label()
-        Me.ComboBox2 = New System.Windows.Forms.ComboBox()
+        Me.ListBox2 = New System.Windows.Forms.ListBox()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.CheckBox2 = New System.Windows.Forms.CheckBox()
         Me.Label9 = New System.Windows.Forms.Label()
@@ -110,83 +110,79 @@ Partial Class SuccsPost1
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(470, 95)
+        Me.Label5.Location = New System.Drawing.Point(470, 75)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(100, 17)
         Me.Label5.TabIndex = 6
         Me.Label5.Text = "温度"
         '
-        'ComboBox1
+        'ListBox1
         '
-        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBox1.FormattingEnabled = True
-        Me.ComboBox1.Items.AddRange(New Object() {"空気", "環境", "空気+環境"})
-        Me.ComboBox1.Location = New System.Drawing.Point(560, 92)
-        Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.Size = New System.Drawing.Size(130, 24)
-        Me.ComboBox1.TabIndex = 7
+        Me.ListBox1.FormattingEnabled = True
+        Me.ListBox1.Items.AddRange(New Object() {"空気", "環境", "空気+環境"})
+        Me.ListBox1.Location = New System.Drawing.Point(470, 95)
+        Me.ListBox1.Name = "ListBox1"
+        Me.ListBox1.Size = New System.Drawing.Size(110, 64)
+        Me.ListBox1.TabIndex = 7
         '
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(470, 130)
+        Me.Label6.Location = New System.Drawing.Point(600, 75)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(100, 17)
         Me.Label6.TabIndex = 8
         Me.Label6.Text = "負荷の内訳"
         '
-        'ComboBox3
+        'ListBox3
         '
-        Me.ComboBox3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBox3.FormattingEnabled = True
-        Me.ComboBox3.Items.AddRange(New Object() {"空調", "室内", "顕熱"})
-        Me.ComboBox3.Location = New System.Drawing.Point(560, 127)
-        Me.ComboBox3.Name = "ComboBox3"
-        Me.ComboBox3.Size = New System.Drawing.Size(130, 24)
-        Me.ComboBox3.TabIndex = 9
+        Me.ListBox3.FormattingEnabled = True
+        Me.ListBox3.Items.AddRange(New Object() {"空調", "室内", "顕熱"})
+        Me.ListBox3.Location = New System.Drawing.Point(600, 95)
+        Me.ListBox3.Name = "ListBox3"
+        Me.ListBox3.Size = New System.Drawing.Size(110, 64)
+        Me.ListBox3.TabIndex = 9
         '
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(470, 165)
+        Me.Label7.Location = New System.Drawing.Point(470, 170)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(100, 17)
         Me.Label7.TabIndex = 10
         Me.Label7.Text = "温度目盛"
         '
-        'ComboBox4
+        'ListBox4
         '
-        Me.ComboBox4.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBox4.FormattingEnabled = True
-        Me.ComboBox4.Items.AddRange(New Object() {"季節", "高温", "中温"})
-        Me.ComboBox4.Location = New System.Drawing.Point(560, 162)
-        Me.ComboBox4.Name = "ComboBox4"
-        Me.ComboBox4.Size = New System.Drawing.Size(130, 24)
-        Me.ComboBox4.TabIndex = 11
+        Me.ListBox4.FormattingEnabled = True
+        Me.ListBox4.Items.AddRange(New Object() {"季節", "高温", "中温"})
+        Me.ListBox4.Location = New System.Drawing.Point(470, 190)
+        Me.ListBox4.Name = "ListBox4"
+        Me.ListBox4.Size = New System.Drawing.Size(110, 64)
+        Me.ListBox4.TabIndex = 11
         '
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(470, 200)
+        Me.Label8.Location = New System.Drawing.Point(600, 170)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(100, 17)
         Me.Label8.TabIndex = 12
         Me.Label8.Text = "熱の線"
         '
-        'ComboBox2
+        'ListBox2
         '
-        Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBox2.FormattingEnabled = True
-        Me.ComboBox2.Items.AddRange(New Object() {"放熱", "発生"})
-        Me.ComboBox2.Location = New System.Drawing.Point(560, 197)
-        Me.ComboBox2.Name = "ComboBox2"
-        Me.ComboBox2.Size = New System.Drawing.Size(130, 24)
-        Me.ComboBox2.TabIndex = 13
+        Me.ListBox2.FormattingEnabled = True
+        Me.ListBox2.Items.AddRange(New Object() {"放熱", "発生"})
+        Me.ListBox2.Location = New System.Drawing.Point(600, 190)
+        Me.ListBox2.Name = "ListBox2"
+        Me.ListBox2.Size = New System.Drawing.Size(110, 46)
+        Me.ListBox2.TabIndex = 13
         '
         'CheckBox1
         '
         Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.Location = New System.Drawing.Point(470, 232)
+        Me.CheckBox1.Location = New System.Drawing.Point(470, 265)
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.Size = New System.Drawing.Size(120, 21)
         Me.CheckBox1.TabIndex = 14
@@ -195,7 +191,7 @@ Partial Class SuccsPost1
         'CheckBox2
         '
         Me.CheckBox2.AutoSize = True
-        Me.CheckBox2.Location = New System.Drawing.Point(470, 260)
+        Me.CheckBox2.Location = New System.Drawing.Point(470, 291)
         Me.CheckBox2.Name = "CheckBox2"
         Me.CheckBox2.Size = New System.Drawing.Size(120, 21)
         Me.CheckBox2.TabIndex = 15
@@ -332,13 +328,13 @@ Partial Class SuccsPost1
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.CheckBox2)
         Me.Controls.Add(Me.CheckBox1)
-        Me.Controls.Add(Me.ComboBox2)
+        Me.Controls.Add(Me.ListBox2)
         Me.Controls.Add(Me.Label8)
-        Me.Controls.Add(Me.ComboBox4)
+        Me.Controls.Add(Me.ListBox4)
         Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.ComboBox3)
+        Me.Controls.Add(Me.ListBox3)
         Me.Controls.Add(Me.Label6)
-        Me.Controls.Add(Me.ComboBox1)
+        Me.Controls.Add(Me.ListBox1)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.CheckedListBox2)
         Me.Controls.Add(Me.Label4)
@@ -360,13 +356,13 @@ Partial Class SuccsPost1
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents CheckedListBox2 As System.Windows.Forms.CheckedListBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents ListBox3 As System.Windows.Forms.ListBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
+    Friend WithEvents ListBox4 As System.Windows.Forms.ListBox
     Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
     Friend WithEvents Label9 As System.Windows.Forms.Label

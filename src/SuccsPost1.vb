@@ -31,10 +31,10 @@ Public Class SuccsPost1
         For i = 1 To Nsurf
             CheckedListBox2.Items.Add(Wname(i), False)
         Next i
-        ComboBox1.SelectedIndex = Math.Max(0, ComboBox1.Items.IndexOf(J1 & ""))
-        ComboBox2.SelectedIndex = Math.Max(0, ComboBox2.Items.IndexOf(J2 & ""))
-        ComboBox3.SelectedIndex = Math.Max(0, ComboBox3.Items.IndexOf(J3 & ""))
-        ComboBox4.SelectedIndex = Math.Max(0, ComboBox4.Items.IndexOf(J6 & ""))
+        ListBox1.SelectedIndex = Math.Max(0, ListBox1.Items.IndexOf(J1 & ""))
+        ListBox2.SelectedIndex = Math.Max(0, ListBox2.Items.IndexOf(J2 & ""))
+        ListBox3.SelectedIndex = Math.Max(0, ListBox3.Items.IndexOf(J3 & ""))
+        ListBox4.SelectedIndex = Math.Max(0, ListBox4.Items.IndexOf(J6 & ""))
         CheckBox1.Checked = Humidshow > 0
         CheckBox2.Checked = Heatshow = 1
 
@@ -108,9 +108,9 @@ Public Class SuccsPost1
         For i = 1 To Nsurf
             If CheckedListBox2.GetItemChecked(i - 1) Then Surfshow(i) = 1 Else Surfshow(i) = 0
         Next i
-        J1 = ComboBox1.Text : J2 = ComboBox2.Text : J3 = ComboBox3.Text
+        J1 = ListBox1.Text : J2 = ListBox2.Text : J3 = ListBox3.Text
         ' "季節" is the scale chosen by the season, which SuccsPost2 knows as "".
-        If ComboBox4.SelectedIndex = 0 Then J6 = "" Else J6 = ComboBox4.Text
+        If ListBox4.SelectedIndex = 0 Then J6 = "" Else J6 = ListBox4.Text
         If CheckBox1.Checked Then Humidshow = 1 Else Humidshow = 0
         If CheckBox2.Checked Then Heatshow = 1 Else Heatshow = 0
 
