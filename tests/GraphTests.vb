@@ -30,6 +30,8 @@ Public Class GraphTests
                 CalcRunTests.Run(f, f.Button1, f.Button3, 7, Sub()
                                                                  f.TextBox7.Text = "1" : f.TextBox8.Text = "1"
                                                                  f.TextBox9.Text = "1" : f.TextBox10.Text = "7"
+                                                                 ' Without outdoor air the rows still end in OSH, OLH, tSl, tSW.
+                                                                 CoeffCom.Jex = 0
                                                              End Sub)
             Else
                 Dim f As New Calc2
