@@ -1,0 +1,39 @@
+' Runs that rest on lines mended for issue 11.
+Public Class CalcSlipTests
+    ' The first run of a session: Albe is empty when the form loads and is read by PreCalc, and
+    ' Solar must use the chosen surroundings' albedo (道路, index 1) for the months without snow.
+    <Fact>
+    Public Sub FirstRunOfASessionUsesTheChosenAlbedo()
+        Array.Clear(Albe, 0, Albe.Length)
+        Dim f As New Calc3
+        CalcRunTests.Run(f, f.Button3, f.Button1, 5, Sub()
+                                                         f.CheckedListBox1.SelectedIndex = 3
+                                                         f.CheckedListBox2.SelectedIndex = 0
+                                                     End Sub)
+        Assert.True(Albe(1) > 0)
+        Assert.Equal(Albe(1), RO(7))
+    End Sub
+
+    ' 計算継続 after a Calc6 period run: 設定 again (no ground grid on a continued run) takes the
+    ' ground temperatures at the new period's start and appends its days to the first run's file.
+    <Fact>
+    Public Sub Calc6ContinuedRunAppendsToTheFirstRunsFile()
+        Dim f As New Calc6
+        CalcRunTests.Run(f, f.Button1, f.Button3, 3, Sub()
+                                                         f.TextBox7.Text = "1" : f.TextBox8.Text = "1"
+                                                         f.TextBox9.Text = "1" : f.TextBox10.Text = "3"
+                                                     End Sub)
+        Dim first As String = Fy
+        Keizoku = 1                                   ' what SuccsCal3's 計算継続 does
+        Dim g As New Calc6
+        g.Show()
+        g.TextBox8.Text = "8" : g.TextBox10.Text = "9"
+        Answering(Sub() g.Button3.PerformClick())
+        Application.OpenForms.OfType(Of SuccsCal3)().Single().Close()
+        Assert.Equal(first, Fy)
+        Assert.Equal({1, 8}, {m11, n11})
+        CfileInput()
+        Assert.Equal(5, Nichi)
+        Assert.Equal(" 1/ 9", sig1)
+    End Sub
+End Class
