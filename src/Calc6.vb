@@ -2,6 +2,8 @@ Imports System.IO
 
 Public Class Calc6
     Dim fb As String
+    ' JTo and the weather file ({0} = the place) of this form; Calc7 sets its own.
+    Protected JT As Integer = 4, Wfile As String = "../../has-Data\{0}.has"
     Dim dummy, dummy1, dummy2, dummy3 As String          'データ取り込み用ダミー変数
     Dim i, m As Integer
     Private Structure test
@@ -150,7 +152,7 @@ Public Class Calc6
         Dim ck As Integer
         Dim ans As Integer
         If ck = 0 Then
-            JTo = 4
+            JTo = JT
             Title = TextBox3.Text
             nissu = Val(TextBox4.Text)
             With ComboBox1
@@ -176,7 +178,7 @@ Public Class Calc6
             rLong = Val(TextBox6.Text)
             ' This path is relative to the working directory. The weather file is named after the
             ' selected location.
-            Dim uriage2 As String = "../../has-Data\" & Regn & ".has"
+            Dim uriage2 As String = String.Format(Wfile, Regn)
             Dim filePath2 As String = uriage2
             If System.IO.File.Exists(filePath2) Then
                 System.Windows.Forms.MessageBox.Show("ファイル[" & filePath2 & "]は存在します。計算はOKです")
@@ -189,6 +191,7 @@ Public Class Calc6
             If ans = 0 Then
                 mm1 = Val(TextBox7.Text)
                 nn1 = Val(TextBox8.Text)
+                m11 = mm1 : n11 = nn1
                 mm2 = Val(TextBox9.Text)
                 nn2 = Val(TextBox10.Text)
                 MsHeating = Val(TextBox11.Text)    '暖房始
@@ -211,7 +214,7 @@ Public Class Calc6
                 J2 = "放熱"
                 Hasps = "期間計算"
 
-                If Ngn > 0 Then
+                If Ngn > 0 And Keizoku = 0 Then
                     m = 0
                     ' Each grid row is stored twice, so row p fills slots 2p+1 and 2p+2. With Ngn
                     ' = 2, rows 0 and 1 fill slots 1–4 and m ends at 4.
@@ -229,6 +232,7 @@ Public Class Calc6
                 If Keizoku = 0 Then
                     PreCalc()
                 End If
+                Alb = Albe(ComboBox3.SelectedIndex)   ' Albe is read by PreCalc
                 Dim form2 As New SuccsCal3
                 form2.Show()
                 Me.Close()
@@ -268,7 +272,7 @@ Public Class Calc6
     End Sub
 
     Private Sub Calc3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim i As Integer
+        Dim i As Integer, fy0 As String = Fy
         Dim k As Integer = FreeFile()   ' Get unused file number.
         CheckedListBox2.Items.Clear()
         CheckedListBox2.Items.Add("全平日ﾓｰﾄﾞ")
@@ -276,8 +280,8 @@ Public Class Calc6
         CheckedListBox2.Items.Add("平日+土曜+日曜ﾓｰﾄﾞ")
         If Keizoku = 1 Then
             TextBox1.Text = Fm
+            FileName(Fm, fb)              'データファイル名
             If Fm <> "" And Fy = "" Then
-                FileName(Fm, fb)              'データファイル名
                 Fy = fb & ".csv"
             End If
             TextBox2.Text = Fy
@@ -323,7 +327,9 @@ Public Class Calc6
         If Keizoku = 1 Then
             TextBox3.Text = Title
             TextBox4.Text = nissu
-            ComboBox1.SelectedItem = dt
+            For Each s As String In ComboBox1.Items   ' the items are text, dt a number
+                If CSng(s) = dt Then ComboBox1.SelectedItem = s
+            Next
             ListBox1.SelectedItem = Regn
             TextBox5.Text = rLati
             TextBox6.Text = rLong
@@ -342,6 +348,7 @@ Public Class Calc6
             CheckedListBox1.SelectedIndex = 0
             CheckedListBox2.SelectedIndex = 1
             CheckedListBox3.SelectedIndex = 0
+            Fy = fy0 : TextBox2.Text = Fy   ' the selections above rebuilt Fy; keep the first run's file
         End If
         J7 = "時間"
         ' チェックボックスをチェック状態にする

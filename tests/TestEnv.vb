@@ -10,18 +10,18 @@ Public Module TestEnv
     End Sub
 
     ' Runs action and answers every modal window it opens, as a user pressing Enter (the default
-    ' button: OK, Yes, a file dialog's Open/Save) or, with cancel, Escape. The newest window is
-    ' answered first and the click is posted, so a prompt the click opens (e.g. a save dialog's
-    ' "create it?") is answered on a later tick.
+    ' button: OK, Yes, a file dialog's Open/Save) or, with cancel, Escape.
     Public Sub Answering(ByVal action As Action, Optional ByVal cancel As Boolean = False)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
-                               For i = Application.OpenForms.Count - 1 To 0 Step -1
-                                   Dim f As Form = Application.OpenForms(i)
-                                   If Not f.Modal Then Continue For
-                                   If cancel OrElse f.AcceptButton Is Nothing Then f.DialogResult = DialogResult.Cancel Else f.BeginInvoke(New Action(AddressOf f.AcceptButton.PerformClick))
-                                   Exit For
+                               ' The last modal one is on top (a file dialog's create/overwrite prompt). The
+                               ' press is posted: Mono's timer does not tick again inside its own Tick.
+                               Dim f As Form = Nothing
+                               For Each o As Form In Application.OpenForms
+                                   If o.Modal Then f = o
                                Next
+                               If f Is Nothing Then Return
+                               If cancel OrElse f.AcceptButton Is Nothing Then f.DialogResult = DialogResult.Cancel Else f.BeginInvoke(New Action(AddressOf f.AcceptButton.PerformClick))
                            End Sub
         t.Start()
         Try
