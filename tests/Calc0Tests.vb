@@ -56,4 +56,54 @@ Public Class Calc0Tests
         Assert.Equal("31", f.DataGridView2(1, 14).Value.ToString)
         f.Close()
     End Sub
+
+    ' With Jsl = 0 Solar keeps the direct radiation typed in, zeroed only below the horizon.
+    <Fact>
+    Public Sub SolarKeepsTypedRadiationWhenJslIsZero()
+        InExeDir()
+        CoeffCom.Keizoku = 0
+        Dim f As New Calc0
+        f.Show()
+        f.CheckBox3.Checked = False
+        For h = 1 To 24
+            f.DataGridView2(3, h - 1).Value = "100"
+        Next
+        f.StorePanel()
+        JTo = 0
+        Solar(m11, n11)
+        Assert.Equal(100.0F, Dn(12))
+        Assert.Equal(0.0F, Dn(1))
+        f.Close()
+    End Sub
+
+    ' A one-day run on the sample building writes the hours typed into the grid as the outdoor
+    ' temperature (the column after the hour); 計算継続 (Keizoku = 1) reopens the panel with them
+    ' and appends a second day.
+    <Fact>
+    Public Sub RunWritesTheEnteredTemperatures()
+        Dim f As New Calc0
+        CalcRunTests.Run(f, f.Button3, f.Button1, 1, Sub()
+                                                         f.TextBox4.Text = "1"
+                                                         f.CheckBox1.Checked = False
+                                                         For h = 1 To 24
+                                                             f.DataGridView2(1, h - 1).Value = (h - 12).ToString
+                                                         Next
+                                                     End Sub)
+        Dim rows() As String = File.ReadAllLines(Fy)
+        For h = 1 To 24
+            Assert.Equal(h - 12.0, Val(rows(rows.Length - 25 + h).Split(","c)(1)))
+        Next
+        Keizoku = 1
+        Dim g As New Calc0
+        g.Show()
+        g.TextBox4.Text = "1"
+        Answering(Sub() g.Button1.PerformClick())
+        Application.OpenForms.OfType(Of SuccsCal3)().Single().Close()
+        rows = File.ReadAllLines(Fy)
+        For h = 1 To 24
+            Assert.Equal(h - 12.0, Val(rows(rows.Length - 25 + h).Split(","c)(1)))
+        Next
+        CfileInput()
+        Assert.Equal(2, Nichi)
+    End Sub
 End Class
