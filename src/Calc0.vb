@@ -11,9 +11,10 @@ Public Class Calc0
             .ColumnCount = 5
             .RowCount = 24
             .AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
+            .DefaultCellStyle.Format = "0.#"
             For I = 0 To 4
                 .Columns(I).HeaderText = ColumnHeaderRow(I)
-                .Columns(I).Width = 80
+                .Columns(I).Width = 90
                 .Columns(I).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                 .Columns(I).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 .Columns(I).SortMode = DataGridViewColumnSortMode.NotSortable
