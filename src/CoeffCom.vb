@@ -438,6 +438,8 @@ Module CoeffCom
         Dim mm, i As Integer
         Dim messagestr As String
         Dim x1, km, Nmai, Kcodi As Integer
+        ' A fresh run starts with no warning; SuccsCal3 keeps ck3 to ck5 over the days of the run.
+        ck3 = "-" : ck4 = "-" : ck5 = "-"
         Fxa = FreeFile()
         FileOpen(Fxa, Ratefile, OpenMode.Input)
 

@@ -864,7 +864,7 @@ Public Class SuccsCal3
             CoeffCom.sig = Str(CoeffCom.MsCooling) & "/" & Str(CoeffCom.NsCooling) & "～" & Str(CoeffCom.MeCooling) & "/" & Str(CoeffCom.NeCooling)
             WriteLine(fileNo, "冷房期間", CoeffCom.sig)
             CoeffCom.sig = Str(CoeffCom.MsHeating) & "/" & Str(CoeffCom.NsHeating) & "～" & Str(CoeffCom.MeHeating) & "/" & Str(CoeffCom.NeHeating)
-            WriteLine(fileNo, "冷房期間", CoeffCom.sig)
+            WriteLine(fileNo, "暖房期間", CoeffCom.sig)
         End If
         ' Each group gets one label followed by Nsitu − 1 blanks, so the label sits over the first
         ' room's column.

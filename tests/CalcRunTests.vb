@@ -18,6 +18,8 @@ Public Class CalcRunTests
         Answering(Sub() goButton.PerformClick())
         Dim cal As SuccsCal3 = Application.OpenForms.OfType(Of SuccsCal3)().Single()
         Assert.Equal("計算が終了しました。！", cal.Label2.Text)
+        ' A periodic run that raised no warning shows no "注意!" label.
+        If JTo <= 3 Then Assert.False(cal.Label7.Visible Or cal.Label8.Visible Or cal.Label9.Visible)
         cal.Close()
         Assert.Equal(Path.Combine(d, "sample.csv"), Fy)
         CfileInput()
@@ -70,5 +72,6 @@ Public Class CalcRunTests
                                              f.TextBox7.Text = "1" : f.TextBox8.Text = "1"
                                              f.TextBox9.Text = "1" : f.TextBox10.Text = "7"
                                          End Sub)
+        Assert.Contains("""暖房期間""", File.ReadAllText(Fy))
     End Sub
 End Class
