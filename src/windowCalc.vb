@@ -29,7 +29,6 @@ Public Class windowCalc
             Input(nf, Wfram(i))
             Input(nf, FUval(i))
             Input(nf, GRval(i))
-            WUval(i) = GRval(i) * GUval(i) + (1 - GRval(i)) * FUval(i)
             Nwin = i
         Loop
         FileClose(nf)
@@ -64,15 +63,13 @@ Public Class windowCalc
             DataGridView1(5, i - 1).Value = Wfram(i)
             DataGridView1(6, i - 1).Value = FUval(i)
             DataGridView1(7, i - 1).Value = GRval(i)
-            DataGridView1(8, i - 1).Value = Format(WUval(i), "0.00")
-            DataGridView1(9, i - 1).Value = Format(GRval(i) * GSval(i), "0.00")
+            WindowCalcResult(i)
         Next
         Kdisp = False
     End Sub
 
     ''' <summary>
-    ''' Stores grid row i - 1 as type i and shows its window U value and solar gain coefficient:
-    ''' the glass and frame values weighted by the share of glass.
+    ''' Stores grid row i - 1 as type i and shows its results.
     ''' </summary>
     Private Sub WindowCalcset(ByVal i As Integer)
         Window(i) = DataGridView1(1, i - 1).Value & ""
@@ -82,6 +79,14 @@ Public Class windowCalc
         Wfram(i) = DataGridView1(5, i - 1).Value & ""
         FUval(i) = Val(DataGridView1(6, i - 1).Value)
         GRval(i) = Val(DataGridView1(7, i - 1).Value)
+        WindowCalcResult(i)
+    End Sub
+
+    ''' <summary>
+    ''' Shows type i's window U value and solar gain coefficient in grid row i - 1: the glass and
+    ''' frame values weighted by the share of glass.
+    ''' </summary>
+    Private Sub WindowCalcResult(ByVal i As Integer)
         WUval(i) = GRval(i) * GUval(i) + (1 - GRval(i)) * FUval(i)
         DataGridView1(8, i - 1).Value = Format(WUval(i), "0.00")
         DataGridView1(9, i - 1).Value = Format(GRval(i) * GSval(i), "0.00")
