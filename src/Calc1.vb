@@ -101,6 +101,11 @@ Public Class Calc1
                 FileClose(flnum)
             Else
                 Dim j, K As Integer
+                ' Index 8 is the list's separator, and these sites have no third season.
+                If (Nregn = 8 Or Jhc = 3) Then
+                    MsgBox(IIf(Nregn = 8, "地点を選択してください。", "指定した地点には中間期データはありません。"), MsgBoxStyle.OkOnly, "オープンエラー")
+                    Exit Sub
+                End If
                 FileOpen(flnum, MMfile, OpenMode.Input)
                 For j = 1 To 25
                     Input(flnum, dummy)
@@ -120,7 +125,7 @@ Public Class Calc1
                 Next K
                 ' Site rows are read in order up to Nregn; only the last row's values remain.
                 For j = 9 To Nregn
-                    Input(flnum, spot(K))
+                    Input(flnum, spot(j))
                     Input(flnum, TempL(1))
                     Input(flnum, TempH(1))
                     Input(flnum, Npatern(1))
@@ -290,6 +295,8 @@ Public Class Calc1
                 MsgBox("指定されたデータファイルが開けません！", MsgBoxStyle.OkOnly, "オープンエラー")
                 Me.Close()
             End If
+        Else
+            J112 = 1
         End If
         If (Ngn > 0) Then
             Dim I As Integer, J As Integer
@@ -348,8 +355,8 @@ Public Class Calc1
             DataGridView1.CurrentCell = DataGridView1(2, 0)
         End If
 
-        ' Choosing an input file starts over. Keizoku and Nichi go to 0 and the mode list is
-        ' rebuilt for Jclas.
+        ' Choosing an input file starts over (a cancelled dialog keeps the run). Keizoku and
+        ' Nichi go to 0 and the mode list is rebuilt for Jclas.
         If (J112 = 0) Then
             Keizoku = 0
             Nichi = 0
@@ -439,7 +446,7 @@ Public Class Calc1
         ' This fires ListBox1_SelectedIndexChanged, which sets Nregn and the latitude and
         ' longitude boxes.
         ListBox1.SetSelected(0, True)
-        Regn = ListBox1.SelectedItem(0)
+        Regn = ListBox1.SelectedItem
         J4 = "調整"
         CheckedListBox2.SetItemCheckState(0, CheckState.Checked)
         CheckedListBox3.SetItemCheckState(0, CheckState.Checked)

@@ -347,6 +347,8 @@ Public Class Calc2
                 Me.Close()
             End If
 
+        Else
+            pp = 1
         End If
       
         If Ngn > 0 Then
@@ -409,8 +411,8 @@ Public Class Calc2
             DataGridView1.CurrentCell = DataGridView1.Item(2, 0)
 
         End If
-        ' pp is never assigned, so this block always runs. Any file pick, even a cancelled one,
-        ' resets Keizoku and Nichi and rebuilds the mode list.
+        ' A chosen file (not a cancelled dialog) resets Keizoku and Nichi and rebuilds the mode
+        ' list.
         If pp = 0 Then
             Keizoku = 0
             Nichi = 0
@@ -536,7 +538,7 @@ Public Class Calc2
         ' Selecting a row raises ListBox1_SelectedIndexChanged, which sets Nregn and fills the
         ' latitude and longitude boxes.
         ListBox1.SetSelected(0, True)
-        Regn = ListBox1.SelectedItem(0)
+        Regn = ListBox1.SelectedItem
 
         CheckedListBox2.SetItemCheckState(0, CheckState.Checked)
         Jhc = 1

@@ -139,8 +139,8 @@ Public Class Calc3
         If (File.Exists(Bzfile) = True) Then
 
         Else
-            ' Only the autumn day has a fallback. A missing C 30_Si file is replaced by C 31_Si
-            ' and ic stays 0, so the read below goes ahead with the new path.
+            ' Only the autumn day has a fallback. A missing C 30_Si file is replaced by C 31_Si,
+            ' and the read below goes ahead with the new path if that file exists.
             If tac = "C 30_Si" Then
                 tac = "C 31_Si"　                      '季節指定をしたが、ファイルが存在しない場合
 
@@ -148,6 +148,7 @@ Public Class Calc3
                 a = a & tac & ".hasH"
 
                 Bzfile = "../../hasH-Data/" & a
+                If (File.Exists(Bzfile) = False) Then ic = MsgBox("ファイル" & "[" & Bzfile & "]は存在しません。該当する気象データファイルをダウンロードしましたか？", MsgBoxStyle.OkOnly, "オープンエラー")
             Else
           
                 aa = "ファイル" & "[" & Bzfile & "]は存在しません。該当する気象データファイルをダウンロードしましたか？"
@@ -417,7 +418,7 @@ Public Class Calc3
         CheckedListBox3.SetItemCheckState(0, CheckState.Checked)
         CheckedListBox4.SetItemCheckState(1, CheckState.Checked)
         CheckedListBox5.SetItemCheckState(1, CheckState.Checked)
-        CoeffCom.Regn = ListBox1.SelectedItem(0)
+        CoeffCom.Regn = ListBox1.SelectedItem
         ' These selections fire their handlers, setting J4 to 調整, J8 to Orange and cq to 2.76.
         ' These are the defaults Button1 uses. SetItemCheckState above does not fire them.
         CheckedListBox3.SelectedIndex = 0
@@ -555,6 +556,8 @@ Public Class Calc3
 
                 Me.Close()
             End If
+        Else
+            d = 1
         End If
         OpenFileDialog1 = Nothing
 
@@ -628,8 +631,8 @@ Public Class Calc3
 
         If d = 0 Then
 
-            ' Choosing an input file starts a new run. With Keizoku and Nichi at 0, Button1 runs
-            ' the ground temperature step and PreCalc.
+            ' Choosing an input file (not a cancelled dialog) starts a new run. With Keizoku and
+            ' Nichi at 0, Button1 runs the ground temperature step and PreCalc.
             CoeffCom.Keizoku = 0
             CoeffCom.Nichi = 0
 

@@ -37,6 +37,8 @@ Public Class Calc6
                 Me.Close()
             End If
 
+        Else
+            ck = 1
         End If
         ' The grid is shown only when there are ground-contact rooms. It always has six rows.
         ' Defaults are 30/5 when JTs is 1 for the matching room, otherwise 30/18.
@@ -90,8 +92,7 @@ Public Class Calc6
             DataGridView1.CurrentCell = DataGridView1.Item(2, 0)
 
         End If
-        ' ck is a new local that starts at 0, so this block runs on every click and resets Keizoku
-        ' and Nichi.
+        ' A chosen file (not a cancelled dialog) resets Keizoku and Nichi.
         If ck = 0 Then
             Keizoku = 0
             Nichi = 0
@@ -272,7 +273,7 @@ Public Class Calc6
     End Sub
 
     Private Sub Calc3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim i As Integer, fy0 As String = Fy
+        Dim i As Integer, fy0 As String = Fy, regn0 As String = Regn
         Dim k As Integer = FreeFile()   ' Get unused file number.
         CheckedListBox2.Items.Clear()
         CheckedListBox2.Items.Add("全平日ﾓｰﾄﾞ")
@@ -323,14 +324,14 @@ Public Class Calc6
         ' This raises ListBox1_SelectedIndexChanged, which fills latitude and longitude from
         ' record 0. The location file must hold at least one record.
         ListBox1.SetSelected(0, True)
-        Regn = ListBox1.SelectedItem(0)
+        Regn = ListBox1.SelectedItem
         If Keizoku = 1 Then
             TextBox3.Text = Title
             TextBox4.Text = nissu
             For Each s As String In ComboBox1.Items   ' the items are text, dt a number
                 If CSng(s) = dt Then ComboBox1.SelectedItem = s
             Next
-            ListBox1.SelectedItem = Regn
+            ListBox1.SelectedItem = regn0   ' the selection above replaced Regn
             TextBox5.Text = rLati
             TextBox6.Text = rLong
             TextBox7.Text = mm1

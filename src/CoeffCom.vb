@@ -669,12 +669,12 @@ Module CoeffCom
                     Wn(Lw) = "-"
                     Unitfunction(mm, Nkk, Kcodi)
                     PrintLine(Fxa, "No2", Lw, No(Lw), Nk(Lw), Node(Lw), Kind(Lw), Sw(Lw), BOJ(Lw), BOK(Lw), XOJ(Lw), XOK(Lw))
-                    ' A match at m = 0 adds no kind-5 row. A match with a room adds a row
-                    ' owned by that room (No = m).
+                    ' A match at m = 0, or no match, adds no kind-5 row. A match with a room
+                    ' adds a row owned by that room (No = m).
                     For m = 0 To Nsitu
                         If RN(m) = Dwindow(mm, 7, k) Then Exit For
                     Next m
-                    If m > 0 Then
+                    If m > 0 And m <= Nsitu Then
                         Lw = Lw + 1
                         Kind(Lw) = 5
                         No(Lw) = m
@@ -787,10 +787,11 @@ Module CoeffCom
                     If Len(z1) > 0 And z1 <> "+" Then
                         ' The window list holds single-digit window numbers at odd positions,
                         ' so "1,3" subtracts windows 1 and 3, and "+" subtracts nothing. A 3 ×
-                        ' 5 wall with window 1 of 1.5 × 2 × 1 leaves 12.
+                        ' 5 wall with window 1 of 1.5 × 2 × 1 leaves 12. A blank pane count is
+                        ' one, as in the window's row.
                         For m = 1 To Len(z1) Step 2
                             i = Val(Mid(z1, m, 1))
-                            Sw(Lw) = Sw(Lw) - Val(Dwindow(mm, 3, i)) * Val(Dwindow(mm, 4, i)) * Val(Dwindow(mm, 5, i))
+                            Sw(Lw) = Sw(Lw) - Val(Dwindow(mm, 3, i)) * Val(Dwindow(mm, 4, i)) * Math.Max(Val(Dwindow(mm, 5, i)), 1)
                         Next m
                     End If
                     If Sw(Lw) < 0.0 Then
@@ -842,7 +843,7 @@ Module CoeffCom
                             Exit For
                         End If
                     Next m
-                    NDw(Lw) = m
+                    NDw(Nsitu + m) = m
                     ' Direction m maps to node Nsitu + m, directly after the room nodes.
                     Nk(Lw) = Nsitu + m
                     Nkk = Nk(Lw)
@@ -856,7 +857,7 @@ Module CoeffCom
                     If Nwindow(mm) = 0 And Npart(mm) = 0 And k = 1 Then
                         Lw = Lw + 1
                         Kind(Lw) = 7
-                        NDw(Lw) = NDw(Lw - 1)
+                        NDw(Nsitu + Ndc + Ngn + Ngn + mmo + mm) = NDw(Nk(Lw - 1))
                         No(Lw) = mm
                         Nk(Lw) = Nsitu + Ndc + Ngn + Ngn + mmo + mm
                         Nkk = Nsitu + Ndc + Ngn + Ngn + mmo + mm
@@ -966,6 +967,9 @@ Module CoeffCom
                         q3 = XOK(k)
                         XOK(k) = X1K(k)
                         X1K(k) = q3
+                        q3 = qqk(k)
+                        qqk(k) = qqka(k)
+                        qqka(k) = q3
                         XX(No(k)) = XX(No(k)) + XOJ(k)
                     End If
                 Next k
@@ -1289,6 +1293,9 @@ Module CoeffCom
     Sub dtchange()
         Dim k As Integer
         Dim xx, fa2 As Single
+        For k = 1 To Nsitu
+            XY(k) = 0.0
+        Next k
         For Lw = 1 To kabe
             XOK(Lw) = BOK(Lw) * dt + qqk(Lw) * Sw(Lw)
             X1K(Lw) = B1K(Lw) * dt + qqka(Lw) * Sw(Lw)

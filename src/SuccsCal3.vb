@@ -97,7 +97,7 @@ Public Class SuccsCal3
         Label3.Text = "しばらくお待ちください。"
 
         ' m1/n1 restart from m11/n11. In period mode each weather read overwrites them with the
-        ' file's month/day, while GroundTemp keeps being called with m11/n11.
+        ' file's month/day, and GroundTemp follows that date.
         CoeffCom.m1 = CoeffCom.m11 : CoeffCom.n1 = CoeffCom.n11
         CoeffCom.ck1 = "-" : CoeffCom.ck2 = "-"
         If CoeffCom.JTo <= 3 Then
@@ -276,7 +276,7 @@ Public Class SuccsCal3
                     ' Ground temperatures are refreshed only when the building has grounded rooms
                     ' (Ngn > 0).
                     If CoeffCom.Ngn > 0 Then
-                        CoeffCom.GroundTemp(CoeffCom.m11, CoeffCom.n11)
+                        CoeffCom.GroundTemp(CoeffCom.m1, CoeffCom.n1)
                     End If
 
                     TempCalc()
@@ -307,7 +307,7 @@ Public Class SuccsCal3
                     AllSet()
                     CoeffCom.Solar(CoeffCom.m1, CoeffCom.n1)
                     If CoeffCom.Ngn > 0 Then
-                        CoeffCom.GroundTemp(CoeffCom.m11, CoeffCom.n11)
+                        CoeffCom.GroundTemp(CoeffCom.m1, CoeffCom.n1)
                     End If
 
                     TempCalc()
@@ -335,7 +335,7 @@ Public Class SuccsCal3
                     AllSet()
                     CoeffCom.Solar(CoeffCom.m1, CoeffCom.n1)
                     If CoeffCom.Ngn > 0 Then
-                        CoeffCom.GroundTemp(CoeffCom.m11, CoeffCom.n11)
+                        CoeffCom.GroundTemp(CoeffCom.m1, CoeffCom.n1)
                     End If
 
                     TempCalc()
@@ -1687,7 +1687,7 @@ Public Class SuccsCal3
                                     Next i0
                                     CoeffCom.Nkk = i0
                                     CoeffCom.Vo(i) = Val(CoeffCom.DVent(i, CoeffCom.kvz + j, CoeffCom.Khour))
-                                    If CoeffCom.JBldg = 0 Then
+                                    If CoeffCom.JBldg = 0 Or j = 1 Then
                                         CoeffCom.Vo(i) = CoeffCom.Vo(i) * CoeffCom.VoL(i)
                                     End If
                                     LH(i) = LH(i) + 700 * CoeffCom.Vo(i) * (CoeffCom.Hv(i) - CoeffCom.Hv(CoeffCom.Nkk))

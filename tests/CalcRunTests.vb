@@ -5,13 +5,7 @@ Public Class CalcRunTests
     ' it with the form's own file button and, after setup, presses 設定. SuccsCal3 must finish,
     ' and CfileInput must read back one block of 24 hourly rows per day.
     Friend Shared Sub Run(ByVal f As Form, ByVal openButton As Button, ByVal goButton As Button, ByVal days As Integer, ByVal setup As Action)
-        InExeDir()
-        Dim d As String = Path.Combine(Path.GetTempPath(), "calcrun")
-        Directory.CreateDirectory(d)
-        For Each ext As String In {".dat", ".wal"}
-            File.Copy(Path.Combine(ExeDir, "../../../examples/sample" & ext), Path.Combine(d, "sample" & ext), True)
-        Next
-        Fm = Path.Combine(d, "sample.dat")
+        Dim d As String = SampleCopy()
         f.Show()
         Answering(Sub() openButton.PerformClick())
         setup()
@@ -26,6 +20,18 @@ Public Class CalcRunTests
         Assert.Equal(days, Nichi)
         Assert.Equal("事務室", RN(1))
     End Sub
+
+    ' The sample's copy in a temporary folder becomes Fm, the file a form's 入力ファイル指定 offers.
+    Friend Shared Function SampleCopy() As String
+        InExeDir()
+        Dim d As String = Path.Combine(Path.GetTempPath(), "calcrun")
+        Directory.CreateDirectory(d)
+        For Each ext As String In {".dat", ".wal"}
+            File.Copy(Path.Combine(ExeDir, "../../../examples/sample" & ext), Path.Combine(d, "sample" & ext), True)
+        Next
+        Fm = Path.Combine(d, "sample.dat")
+        Return d
+    End Function
 
     <Fact>
     Public Sub Calc1Runs()
@@ -73,5 +79,9 @@ Public Class CalcRunTests
                                              f.TextBox9.Text = "1" : f.TextBox10.Text = "7"
                                          End Sub)
         Assert.Contains("""暖房期間""", File.ReadAllText(Fy))
+        ' The ground under 事務室 is taken at each day's date, the last one 1/7.
+        Dim ground As Single = Etmp(1)
+        GroundTemp(1, 7)
+        Assert.Equal(ground, Etmp(1))
     End Sub
 End Class

@@ -1,4 +1,4 @@
-' Runs that rest on lines mended for issue 11.
+' Runs that rest on lines mended for issues 11 and 20.
 Public Class CalcSlipTests
     ' The first run of a session: Albe is empty when the form loads and is read by PreCalc, and
     ' Solar must use the chosen surroundings' albedo (道路, index 1) for the months without snow.
@@ -35,5 +35,52 @@ Public Class CalcSlipTests
         CfileInput()
         Assert.Equal(5, Nichi)
         Assert.Equal(" 1/ 9", sig1)
+    End Sub
+
+    ' 設定 that cannot run shows its message and keeps the form: Calc1 on the list's separator
+    ' (index 8), on a daily-profile site with no season ticked (a site change clears the ticks),
+    ' and Calc3 on an autumn day of the EA data whose file and fallback file are both missing.
+    <Fact>
+    Public Sub SettingsWithoutWeatherDataDoNotRun()
+        CalcRunTests.SampleCopy()
+        Keizoku = 0
+        Dim f As New Calc1
+        f.Show()
+        Answering(Sub() f.Button3.PerformClick())
+        For Each site As Integer In {8, 9}
+            f.ListBox1.SelectedIndex = site
+            If site = 8 Then f.CheckedListBox2.SelectedIndex = 0
+            Answering(Sub() f.Button1.PerformClick())
+            Assert.False(f.IsDisposed)
+        Next
+        f.Close()
+        Dim g As New Calc3
+        g.Show()
+        g.ListBox1.SelectedIndex = 1
+        g.CheckedListBox4.SelectedIndex = 0
+        g.CheckedListBox1.SelectedIndex = 2
+        Answering(Sub() g.Button1.PerformClick())
+        Assert.False(g.IsDisposed)
+        g.Close()
+        Assert.Empty(Application.OpenForms.OfType(Of SuccsCal3)())
+    End Sub
+
+    ' Calc6 opened for 計算継続 shows the first run's site; a cancelled 入力ファイル指定 on a
+    ' calculation form keeps the run to be continued.
+    <Fact>
+    Public Sub ContinuedRunKeepsItsSiteAndState()
+        InExeDir()
+        Keizoku = 1 : Nichi = 3 : Regn = "東京"
+        Dim f As New Calc6
+        f.Show()
+        Assert.Equal("東京", f.ListBox1.SelectedItem)
+        Assert.Equal("東京", Regn)
+        f.Close()
+        Dim g As New Calc3
+        g.Show()
+        Answering(Sub() g.Button3.PerformClick(), cancel:=True)
+        Assert.Equal({1, 3}, {Keizoku, Nichi})
+        g.Close()
+        Keizoku = 0
     End Sub
 End Class

@@ -1,4 +1,4 @@
-' Jobs that rest on the lines mended in issue 12.
+' Jobs that rest on the lines mended in issues 12 and 20.
 Public Class SuccsCal3SlipTests
     ' CoeffCom.GroundTemp, which period runs call every day for grounded rooms.
     <Fact>
@@ -29,5 +29,26 @@ Public Class SuccsCal3SlipTests
                                                           Next m
                                                       End Sub)
         Assert.NotEqual(0.0F, CoeffCom.RLH(2, 12))
+    End Sub
+
+    ' With flows as given (JBldg 1) the first ventilation link is in air changes, as the sensible
+    ' balance takes it: 0.3 of 事務室's 81 m³ held at 40 % against the outdoor air adds about
+    ' 700 × 24.3 × 0.0053 = 90 W of latent load at noon. The room's gains are set to 0, so that
+    ' it is heated.
+    <Fact>
+    Public Sub FirstVentilationLinkIsInAirChangesForTheLatentLoad()
+        Dim noon(1) As Single
+        For Each v As Integer In {0, 1}
+            Dim f As New Calc2
+            CalcRunTests.Run(f, f.Button3, f.Button1, 5, Sub()
+                                                              CoeffCom.JBldg = 1
+                                                              For h = 1 To 24
+                                                                  CoeffCom.DVent(1, 1, h) = If(v = 0, "0", "0.3")
+                                                                  CoeffCom.Dlight(1, 1, h) = 0 : CoeffCom.Dhuman(1, 1, h) = 0 : CoeffCom.Dapara(1, 1, h) = 0
+                                                              Next h
+                                                          End Sub)
+            noon(v) = CoeffCom.RLH(1, 12)
+        Next
+        Assert.InRange(noon(1) - noon(0), 80.0F, 100.0F)
     End Sub
 End Class
