@@ -391,6 +391,7 @@ Public Class SuccsPost2
 
         If Nis = 1 Then
             Leng = 15
+            rightpoint = 150 + 24 * Leng
             Dim f As Font = New Font("ＭＳ Ｐゴシック", 10)
             Dim p As Pen = New Pen(Color.Black, 1)
             For i = 0 To 24 Step 6
