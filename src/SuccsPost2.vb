@@ -96,7 +96,7 @@ Public Class SuccsPost2
                         nn = 4
                     End If
                     ' J6 overrides the scale chosen from Jhc. AxisDraw2 applies the same override
-                    ' to its labels, so the two must be changed together.
+                    ' to its labels and the dotted loops below to theirs, so all must change together.
                     If J6 = "高温" Then
                         Lbase = 360
                         nn = 8
@@ -119,8 +119,9 @@ Public Class SuccsPost2
 
                     y2 = Lbase - ZZ * nn
                     g.DrawLine(New Pen(colorx(n), 2), Kx, y, rp, y2)
-                    ' Keeps hour m as the previous point for hour m + 1.
-                    Cm(n, 0) = Cm(n, m)
+                    ' Keeps hour m as the previous point for hour m + 1. With 空気+環境 the loop
+                    ' below still reads Cm(n, 0) and keeps it itself.
+                    If J1 <> "空気+環境" Then Cm(n, 0) = Cm(n, m)
                     Cim(n, 0) = Cim(n, m)
                 End If
             Next n ' Situation temperature
@@ -129,8 +130,10 @@ Public Class SuccsPost2
                 ' This loop uses the Kx, rp and nn left by the loop above.
                 For n = 1 To Nsitu   ' Situation temperature
                     If Nrmshow(n) >= 0 Then
-                        If Jhc = 1 Then
+                        If Jhc = 1 And J6 = "" Then
                             Lbase = 160       ' 暖房
+                        ElseIf (Jhc = 3 And J6 = "") Or J6 = "中温" Then
+                            Lbase = 280
                         Else
                             Lbase = 360       ' 冷房
                         End If
@@ -154,8 +157,10 @@ Public Class SuccsPost2
             If Nsurf > 0 And J1 <> "空気+環境" Then    ' Surface temperature
                 For n = 1 To Nsurf
                     If Surfshow(n) > 0 Then
-                        If Jhc = 1 Then
+                        If Jhc = 1 And J6 = "" Then
                             Lbase = 160
+                        ElseIf (Jhc = 3 And J6 = "") Or J6 = "中温" Then
+                            Lbase = 280
                         Else
                             Lbase = 360
                         End If
