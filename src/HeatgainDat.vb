@@ -243,25 +243,25 @@ Public Class HeatgainDat
         End If
 
         Select Case JTs(Nrm)
-            Case JTs(Nrm) = 0
+            Case 0
                 CheckedListBox1.SetItemCheckState(0, 1)
                 CheckedListBox1.SetItemCheckState(1, 0)
                 CheckedListBox1.SetItemCheckState(2, 0)
-            Case JTs(Nrm) = 1
+            Case 1
                 CheckedListBox1.SetItemCheckState(1, 1)
                 CheckedListBox1.SetItemCheckState(0, 0)
                 CheckedListBox1.SetItemCheckState(2, 0)
-            Case JTs(Nrm) = 2
-                CheckedListBox2.SetItemCheckState(2, 1)
-                CheckedListBox2.SetItemCheckState(0, 0)
-                CheckedListBox2.SetItemCheckState(1, 0)
+            Case 2
+                CheckedListBox1.SetItemCheckState(2, 1)
+                CheckedListBox1.SetItemCheckState(0, 0)
+                CheckedListBox1.SetItemCheckState(1, 0)
         End Select
         Select Case JHs(Nrm)
-            Case JHs(Nrm) = 0
+            Case 0
                 CheckedListBox1.SetItemCheckState(0, 1)
                 CheckedListBox1.SetItemCheckState(1, 0)
 
-            Case JHs(Nrm) = 1
+            Case 1
 
                 CheckedListBox1.SetItemCheckState(1, 1)
                 CheckedListBox1.SetItemCheckState(0, 0)
@@ -501,7 +501,7 @@ Public Class HeatgainDat
     End Sub
     Private Sub DataGridView2_Mouseclick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView2.MouseClick
         ' マウスがあった位置にある DataGridView のセルの情報を取得する
-        Dim hti As DataGridView.HitTestInfo = Me.DataGridView1.HitTest(e.X, e.Y)
+        Dim hti As DataGridView.HitTestInfo = Me.DataGridView2.HitTest(e.X, e.Y)
 
         Select Case hti.Type
             Case DataGridViewHitTestType.Cell
@@ -513,7 +513,7 @@ Public Class HeatgainDat
 
     Private Sub DataGridView3_Mouseclick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView3.MouseClick
         ' マウスがあった位置にある DataGridView のセルの情報を取得する
-        Dim hti As DataGridView.HitTestInfo = Me.DataGridView1.HitTest(e.X, e.Y)
+        Dim hti As DataGridView.HitTestInfo = Me.DataGridView3.HitTest(e.X, e.Y)
 
         Select Case hti.Type
             Case DataGridViewHitTestType.Cell
