@@ -271,8 +271,8 @@ Public Class OperationDat
                 CheckedListBox1.SetItemCheckState(2, CheckState.Unchecked)
 
                 '        DataGridView1       ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-                For i = 0 To 6 ' 列数
-                    ' Temperature and humidity controlled: every column becomes editable.
+                For i = 1 To 6 ' 列数
+                    ' Temperature and humidity controlled: every column but the time becomes editable.
                     DataGridView1.Columns(i).ReadOnly = False
                     DataGridView2.Columns(i).ReadOnly = False
                 Next
@@ -309,12 +309,12 @@ Public Class OperationDat
                 CheckedListBox1.SetItemCheckState(1, CheckState.Unchecked)
                 CheckedListBox1.SetItemCheckState(2, CheckState.Checked)
 
-                ' Temperature-only room: Step 2 covers columns 0, 2, 4 and 6, so the time and
-                ' humidity columns become read-only. The humidity headers are shaded darker to
-                ' mark them.
-                For i = 0 To 6 Step 2 ' 列数     
-                    DataGridView1.Columns(i).ReadOnly = True
-                    DataGridView2.Columns(i).ReadOnly = True
+                ' Temperature-only room: the time and humidity columns (0, 2, 4 and 6) become
+                ' read-only and the temperature columns editable. The humidity headers are shaded
+                ' darker to mark them.
+                For i = 0 To 6 ' 列数     
+                    DataGridView1.Columns(i).ReadOnly = (i Mod 2 = 0)
+                    DataGridView2.Columns(i).ReadOnly = (i Mod 2 = 0)
                 Next
 
                 DataGridView1.EnableHeadersVisualStyles = False
