@@ -127,7 +127,7 @@ Public Class VentilationDat
         Dim f2 As Form
 
         ' DVent is updated before the question, so the edits stay in memory even if the user
-        ' answers No.
+        ' answers No, which keeps this form open.
         VentilationDatset()
 
         If Nrm = Nsitu Then
@@ -143,8 +143,8 @@ Public Class VentilationDat
 
             f2 = New RoomDat
             f2.Show()
+            Me.Close()
         End If
-        Me.Close()
     End Sub
 
     ''' <summary>
@@ -457,11 +457,11 @@ Public Class VentilationDat
         Dim i, j As Integer
 
         ' The copy runs only when the corner is at or right of and below the source. Otherwise
-        ' nothing happens.
+        ' nothing happens. Row 0 (headings and neighbour-room pickers) is never written.
         If tag2 <= jy And tag1 <= jx Then
 
             For i = tag1 To jx
-                For j = tag2 To jy
+                For j = Math.Max(tag2, 1) To jy
                     ' Before any click, jgrid is 0, so no case matches and nothing is written.
                     Select Case jgrid
                         Case 1
