@@ -16,8 +16,6 @@ Public Class TempFileOpen
                 Call CoeffCom.Tfileinput(CoeffCom.Fv)
             End If
         Else
-            ' Any result other than OK, including Cancel, shows this error.
-            MsgBox("指定されたデータファイルが開けません！", , "オープンエラー")
             Me.Close()
         End If
         Me.Close()

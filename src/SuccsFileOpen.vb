@@ -20,8 +20,6 @@ Public Class SuccsFileOpen
                     DfileInput(Fm)
                 End If
             Else
-                ' Reached on Cancel too, not only on a failed open.
-                MsgBox("指定されたデータファイルが開けません！", MsgBoxStyle.OkOnly, "オープンエラー")
                 Me.Close()
             End If
         End With
