@@ -96,7 +96,7 @@ Public Class BuildingDat
     End Sub
 
     ''' <summary>
-    ''' This stores everything except the ground data, then asks whether to save. Name warnings from
+    ''' This stores everything, ground data included, then asks whether to save. Name warnings from
     ''' NameDatSet do not stop the save.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -105,6 +105,7 @@ Public Class BuildingDat
         BuildingDatSpecSet()
         DirectionDatSet()
         NameDatSet()
+        earthdatset()
         msg2 = "ファイルへ保存しますか？"
         missing = MsgBox(msg2, MsgBoxStyle.YesNo, "ファイル保存")
         ' 6 is MsgBoxResult.Yes. The shared values above have already been stored, even when the
