@@ -14,6 +14,8 @@ Public Class TempFileOpen
             CoeffCom.Fv = OpenFileDialog1.FileName
             If Not IsNothing(CoeffCom.Fv) Then
                 Call CoeffCom.Tfileinput(CoeffCom.Fv)
+            Else
+                MsgBox("指定されたデータファイルが開けません！", , "オープンエラー")
             End If
         Else
             Me.Close()

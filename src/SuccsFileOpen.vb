@@ -18,6 +18,8 @@ Public Class SuccsFileOpen
                 Fm = OpenFileDialog1.FileName
                 If IsNothing(Fm) = False Then
                     DfileInput(Fm)
+                Else
+                    MsgBox("指定されたデータファイルが開けません！", MsgBoxStyle.OkOnly, "オープンエラー")
                 End If
             Else
                 Me.Close()
