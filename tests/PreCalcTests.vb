@@ -1,9 +1,9 @@
 ' CoeffCom.PreCalc, which every calculation runs first, on the sample building with one change.
 Public Class PreCalcTests
     Private Sub Sample()
-        InExeDir()
-        CoeffCom.DfileInput(Path.Combine(ExeDir, "../../../examples/sample.dat"))
-        CoeffCom.Fw = Path.Combine(ExeDir, "../../../examples/sample.wal")
+        Dim d As String = CalcRunTests.SampleCopy()
+        CoeffCom.DfileInput(CoeffCom.Fm)
+        CoeffCom.Fw = Path.Combine(d, "sample.wal")
     End Sub
 
     ' Two windows take nodes 11 and 12 (after 2 rooms, 6 directions and a ground entry); the
