@@ -101,16 +101,16 @@ Public Class BuildingDat
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim msg2 As String
-        Dim i, missing As Integer
+        Dim i, FTx As Integer
         BuildingDatSpecSet()
         DirectionDatSet()
         NameDatSet()
         earthdatset()
         msg2 = "ファイルへ保存しますか？"
-        missing = MsgBox(msg2, MsgBoxStyle.YesNo, "ファイル保存")
+        FTx = MsgBox(msg2, MsgBoxStyle.YesNo, "ファイル保存")
         ' 6 is MsgBoxResult.Yes. The shared values above have already been stored, even when the
         ' answer is No.
-        If missing = 6 Then
+        If FTx = 6 Then
             Dim frmU As New SuccsFileSave()   '子フォームを定義 
             frmU.Show()    ' 子フォームを表示 
             Me.Close()

@@ -169,10 +169,10 @@ Public Class Calc1
             kz = CheckedListBox1.SelectedIndex + 1
             Dim J112 As Integer = 0
             ck7 = ""
-            For Each J113 In CheckedListBox1.CheckedItems
+            For Each itm In CheckedListBox1.CheckedItems
                 J112 = 1
-                ck7 = ck7 + J113.ToString + vbNewLine
-            Next J113
+                ck7 = ck7 + itm.ToString + vbNewLine
+            Next itm
             ' With no mode checked, the setup is dropped and the menu reopens.
             If J112 = 0 Then
                 MsgBox("発生熱・換気モードが選択されていません。")
@@ -499,15 +499,15 @@ Public Class Calc1
     Private Sub CheckedListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox2.SelectedIndexChanged
         Dim text As String
         Dim messa As Integer = 0
-        Dim J1 As Integer = CheckedListBox2.SelectedIndex
+        Dim k As Integer = CheckedListBox2.SelectedIndex
         ' The warning path leaves the check states unchanged; the mode list below is still
         ' rebuilt.
-        If (J1 = 2 And Nregn > 7) Then
+        If (k = 2 And Nregn > 7) Then
             text = "指定した地点には中間期データはありません。"
             messa = MsgBox(text, MsgBoxStyle.OkOnly, "オープンエラー")
 
         ElseIf (messa = 0) Then
-            Select Case J1
+            Select Case k
                 Case 0
                     CheckedListBox2.SetItemCheckState(0, CheckState.Checked)
                     CheckedListBox2.SetItemCheckState(1, CheckState.Unchecked)
@@ -526,7 +526,7 @@ Public Class Calc1
         If (Jclas = 1) Then
             ' With Jclas = 1, the mode not valid for the season shows as "ー", so the other modes
             ' keep their positions for kzz.
-            Select Case J1
+            Select Case k
                 Case 0
                     Jhc = 1
                     CheckedListBox1.Items.Clear()

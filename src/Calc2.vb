@@ -279,8 +279,8 @@ Public Class Calc2
 
             If i = 0 Then
                 MsgBox("発生熱・換気モードが選択されていません。")
-                Dim i3 As Form = New Succsmenu
-                i3.Show()
+                Dim frm As Form = New Succsmenu
+                frm.Show()
                 Me.Close()
                 Exit Sub
             End If
@@ -300,11 +300,11 @@ Public Class Calc2
             FileClose(fn1)
 
             If ic > 0 Then
-                Dim i2 As Form = New Succsmenu
-                i2.Show()
+                Dim frm As Form = New Succsmenu
+                frm.Show()
             Else
-                Dim i1 As Form = New SuccsCal3
-                i1.Show()
+                Dim frm As Form = New SuccsCal3
+                frm.Show()
             End If
             Me.Close()
 
@@ -312,8 +312,8 @@ Public Class Calc2
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim i2 As Form = New Succsmenu
-        i2.Show()
+        Dim frm As Form = New Succsmenu
+        frm.Show()
         Me.Close()
     End Sub
 
@@ -354,9 +354,9 @@ Public Class Calc2
         If Ngn > 0 Then
 
             DataGridView1.Visible = True
-            Dim text() As String = {"番号", "接地室名", "年間最高室温(℃)", "年間最低室温(℃)"}
-            Dim width() As Integer = {30, 70, 70, 70}
-            Dim m1 As Integer
+            Dim ColumnHeaderRow() As String = {"番号", "接地室名", "年間最高室温(℃)", "年間最低室温(℃)"}
+            Dim ColumnHeaderWidth() As Integer = {30, 70, 70, 70}
+            Dim k As Integer
 
             With DataGridView1
                 .Columns.Clear()
@@ -367,8 +367,8 @@ Public Class Calc2
                 DataGridView1.ColumnCount = 4
 
                 For i = 0 To 3
-                    .Columns(i).HeaderText = text(i)
-                    .Columns(i).Width = width(i)
+                    .Columns(i).HeaderText = ColumnHeaderRow(i)
+                    .Columns(i).Width = ColumnHeaderWidth(i)
 
                     .Columns(i).HeaderCell.Style.Font = New Font("MS UI Gothic", 8.5)
                     .Columns(i).HeaderCell.Style.ForeColor = Color.Black
@@ -387,12 +387,12 @@ Public Class Calc2
             End With
             For i = 0 To Ngn - 1
                 DataGridView1.Item(1, i).Value = Ground(i + 1)
-                For m1 = 1 To Nsitu
-                    If Ground(i + 1) = RN(m1) Then
+                For k = 1 To Nsitu
+                    If Ground(i + 1) = RN(k) Then
 
                         ' The default maximum is 30 for every room. The minimum is 5 when JTs = 1
                         ' and 18 otherwise, and the user can edit both before Button1 reads them.
-                        If JTs(m1) = 1 Then
+                        If JTs(k) = 1 Then
                             DataGridView1.Item(2, i).Value = 30
                             DataGridView1.Item(3, i).Value = 5
                         Else
@@ -465,8 +465,8 @@ Public Class Calc2
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim i2 As Form = New Succsmenu
-        i2.Show()
+        Dim frm As Form = New Succsmenu
+        frm.Show()
         Me.Close()
 
     End Sub

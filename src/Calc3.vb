@@ -226,9 +226,9 @@ Public Class Calc3
             Dim j As Integer
             j = 0
             CoeffCom.ck7 = ""
-            For Each hoge In CheckedListBox2.CheckedItems
+            For Each itm In CheckedListBox2.CheckedItems
                 j = j + 1
-                CoeffCom.ck7 = CoeffCom.ck7 & hoge.ToString() & vbCrLf
+                CoeffCom.ck7 = CoeffCom.ck7 & itm.ToString() & vbCrLf
             Next
 
             If j = 0 Then
@@ -350,7 +350,7 @@ Public Class Calc3
     End Sub
 
 
-    Private Sub Calc5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Calc3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim fileNo As Integer
         fileNo = FreeFile()

@@ -44,8 +44,8 @@ Public Class Calc6
         ' Defaults are 30/5 when JTs is 1 for the matching room, otherwise 30/18.
         If Ngn > 0 Then
             DataGridView1.Visible = True
-            Dim Head() As String = {"番号", "接地室名称", "年間最高室温(℃)", "年間最低室温(℃)"}
-            Dim Width() As Integer = {30, 80, 70, 70}
+            Dim ColumnHeaderRow() As String = {"番号", "接地室名称", "年間最高室温(℃)", "年間最低室温(℃)"}
+            Dim ColumnHeaderWidth() As Integer = {30, 80, 70, 70}
             With DataGridView1
                 .Columns.Clear()
                 .RowsDefaultCellStyle.BackColor = Color.Empty
@@ -54,8 +54,8 @@ Public Class Calc6
                 Me.DataGridView1.RowCount = 6
                 Me.DataGridView1.ColumnCount = 4
                 For i = 0 To 3
-                    .Columns(i).HeaderText = Head(i)
-                    .Columns(i).Width = Width(i)
+                    .Columns(i).HeaderText = ColumnHeaderRow(i)
+                    .Columns(i).Width = ColumnHeaderWidth(i)
                     .Columns(i).HeaderCell.Style.Font = New System.Drawing.Font("MS UI Gothic", 9.5)
                     .Columns(i).HeaderCell.Style.ForeColor = Color.Black
                     .Columns(i).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -120,8 +120,8 @@ Public Class Calc6
         ' If no mode is checked, the form returns to the menu and closes.
         If i = 0 Then
             MsgBox("発生熱・換気モードが選択されていません。")
-            Dim form2 As New Succsmenu
-            form2.Show()
+            Dim frm As New Succsmenu
+            frm.Show()
             Me.Close()
         End If
     End Sub
@@ -234,8 +234,8 @@ Public Class Calc6
                     PreCalc()
                 End If
                 Alb = Albe(ComboBox3.SelectedIndex)   ' Albe is read by PreCalc
-                Dim form2 As New SuccsCal3
-                form2.Show()
+                Dim frm As New SuccsCal3
+                frm.Show()
                 Me.Close()
             End If
         End If
@@ -243,8 +243,8 @@ Public Class Calc6
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim form2 As New Succsmenu
-        form2.Show()
+        Dim frm As New Succsmenu
+        frm.Show()
         Me.Close()
     End Sub
 
@@ -272,7 +272,7 @@ Public Class Calc6
 
     End Sub
 
-    Private Sub Calc3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Calc6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer, fy0 As String = Fy, regn0 As String = Regn
         Dim k As Integer = FreeFile()   ' Get unused file number.
         CheckedListBox2.Items.Clear()
@@ -372,8 +372,8 @@ Public Class Calc6
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim form2 As New Succsmenu
-        form2.Show()
+        Dim frm As New Succsmenu
+        frm.Show()
         Me.Close()
     End Sub
 

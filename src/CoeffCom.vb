@@ -1186,7 +1186,7 @@ Module CoeffCom
     Public Sub Unitfunction(ByVal Nrm As Integer, ByVal Nkk As Integer, ByVal codi As Integer)
 
         Dim k As Integer
-        Dim xx, fa2 As Single
+        Dim bemf, fa2 As Single
         Dim tat(10), tab(10), tae, tan, tao, taq As Single
 
         For k = 1 To 10
@@ -1262,8 +1262,8 @@ Module CoeffCom
             X1K(Lw) = B1K(Lw) * dt + QKA * Sw(Lw)
         End If
         For k = 1 To 9
-            xx = BEM(Lw, k)
-            EM(Lw, k) = fne(xx, dt)
+            bemf = BEM(Lw, k)
+            EM(Lw, k) = fne(bemf, dt)
             BJ(Lw, k) = tab(k) * Sw(Lw)
             BK(Lw, k) = tat(k) * Sw(Lw)
             ' A zero rate marks an unused term, and fnx would divide by it.
@@ -1273,9 +1273,9 @@ Module CoeffCom
                 XJ(Lw, k) = 0.0
             Else
                 fa2 = BK(Lw, k)
-                XK(Lw, k) = fnx(fa2, xx, dt)
+                XK(Lw, k) = fnx(fa2, bemf, dt)
                 fa2 = BJ(Lw, k)
-                XJ(Lw, k) = fnx(fa2, xx, dt)
+                XJ(Lw, k) = fnx(fa2, bemf, dt)
                 XY(No(Lw)) = XY(No(Lw)) + XJ(Lw, k)
                 XOJ(Lw) = XOJ(Lw) + XJ(Lw, k)
                 X1J(Lw) = X1J(Lw) + XJ(Lw, k)
@@ -1292,7 +1292,7 @@ Module CoeffCom
     ''' </summary>
     Sub dtchange()
         Dim k As Integer
-        Dim xx, fa2 As Single
+        Dim bemf, fa2 As Single
         For k = 1 To Nsitu
             XY(k) = 0.0
         Next k
@@ -1302,17 +1302,17 @@ Module CoeffCom
             XOJ(Lw) = BOJ(Lw) * dt + qqa(Lw) * Sw(Lw)
             X1J(Lw) = B1J(Lw) * dt + qqa(Lw) * Sw(Lw)
             For k = 1 To 10
-                xx = BEM(Lw, k)
-                EM(Lw, k) = fne(xx, dt)
+                bemf = BEM(Lw, k)
+                EM(Lw, k) = fne(bemf, dt)
                 If (BEM(Lw, k) = 0.0) Then
                     EM(Lw, k) = 0.0
                     XK(Lw, k) = 0.0
                     XJ(Lw, k) = 0.0
                 Else
                     fa2 = BK(Lw, k)
-                    XK(Lw, k) = fnx(fa2, xx, dt)
+                    XK(Lw, k) = fnx(fa2, bemf, dt)
                     fa2 = BJ(Lw, k)
-                    XJ(Lw, k) = fnx(fa2, xx, dt)
+                    XJ(Lw, k) = fnx(fa2, bemf, dt)
                     XY(No(Lw)) = XY(No(Lw)) + XJ(Lw, k)
                     XOJ(Lw) = XOJ(Lw) + XJ(Lw, k)
                     X1J(Lw) = X1J(Lw) + XJ(Lw, k)

@@ -1,5 +1,5 @@
 Public Class TempFileOpen
-    Private Sub SuccsFileOpen_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub TempFileOpen_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         With OpenFileDialog1
             .Filter = "ファイル(*.*)|*.*|データファイル(*.txt)|*.txt"
             ' FilterIndex is 1-based, so 2 preselects the *.txt filter.
@@ -25,7 +25,7 @@ Public Class TempFileOpen
 End Class
 
 Public Class TempFileSave
-    Private Sub SuccsFileSave_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub TempFileSave_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         With SaveFileDialog1
             .Filter = "すべてのファイル(*.*)|*.*|データファイル(*.txt)|*.txt"
             .FilterIndex = 2

@@ -205,8 +205,8 @@ Public Class HeatgainDat
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call HeatgainDatset()
-        Dim hexdisp As New VentilationDat
-        hexdisp.Show()
+        Dim frm As New VentilationDat
+        frm.Show()
         Me.Close()
 
     End Sub
@@ -216,8 +216,8 @@ Public Class HeatgainDat
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Call HeatgainDatset()
-        Dim hexdisp As New OperationDat
-        hexdisp.Show()
+        Dim frm As New OperationDat
+        frm.Show()
         Me.Close()
     End Sub
 
@@ -552,8 +552,8 @@ Public Class HeatgainDat
     ''' Cancel does not call HeatgainDatset, so edits made on this screen are not stored.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim hexdisp As New Succsmenu
-        hexdisp.Show()
+        Dim frm As New Succsmenu
+        frm.Show()
         Me.Close()
     End Sub
 
@@ -569,8 +569,8 @@ Public Class HeatgainDat
 
 
         If iRes = vbYes Then
-            Dim hexdisp As New SuccsFileSave
-            hexdisp.Show()
+            Dim frm As New SuccsFileSave
+            frm.Show()
             Me.Close()
         Else
         End If

@@ -110,8 +110,8 @@ Public Class OperationDat
         ' The values are written to the shared arrays before the form closes. This screen's own
         ' data is lost once it closes.
         OperationDatset()
-        Dim Form21 As New HeatgainDat()
-        Form21.Show()
+        Dim frm As New HeatgainDat()
+        frm.Show()
         Me.Close()
     End Sub
 
@@ -120,8 +120,8 @@ Public Class OperationDat
 
         ' Going back also saves what has been entered.
         OperationDatset()
-        Dim Form21 As New WallDat()
-        Form21.Show()
+        Dim frm As New WallDat()
+        frm.Show()
         Me.Close()
 
     End Sub
@@ -418,8 +418,8 @@ Public Class OperationDat
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         'メニュー　 
-        Dim Form21 As New Succsmenu()
-        Form21.Show()
+        Dim frm As New Succsmenu()
+        frm.Show()
         Me.Close()
     End Sub
 
@@ -433,8 +433,8 @@ Public Class OperationDat
         FTx = MsgBox(fra, MsgBoxStyle.YesNo, "ファイル保存")
         If FTx = vbYes Then
             ' ファイル処理化
-            Dim Form21 As New SuccsFileSave()
-            Form21.Show()
+            Dim frm As New SuccsFileSave()
+            frm.Show()
             Me.Close()
         End If
 

@@ -68,8 +68,8 @@ Public Class RoomDat
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         RoomDatset()
-        Dim Form21 As New WallDat()
-        Form21.Show()
+        Dim frm As New WallDat()
+        frm.Show()
         Me.Close()
     End Sub
 
@@ -78,22 +78,22 @@ Public Class RoomDat
     ''' VentilationDat.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim Form21 As Form
+        Dim frm As Form
         RoomDatset()
         Nrm = Nrm - 1
         If Nrm = 0 Then
-            Form21 = New BuildingDat()
+            frm = New BuildingDat()
         Else
-            Form21 = New VentilationDat()
+            frm = New VentilationDat()
         End If
-        Form21.Show()
+        frm.Show()
         Me.Close()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         'メニュー
-        Dim Form21 As New Succsmenu()
-        Form21.Show()
+        Dim frm As New Succsmenu()
+        frm.Show()
         Me.Close()
     End Sub
 
@@ -188,8 +188,8 @@ Public Class RoomDat
         Dim FTx As Integer
         FTx = MsgBox("ファイルへ保存しますか？", MsgBoxStyle.YesNo, "ファイル保存")
         If FTx = vbYes Then
-            Dim Form21 As New SuccsFileSave()
-            Form21.Show()
+            Dim frm As New SuccsFileSave()
+            frm.Show()
             f.Close()
         End If
     End Sub

@@ -122,7 +122,7 @@ Public Class VentilationDat
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim msg1 As String
-        Dim msg As Integer
+        Dim FTx As Integer
         Dim f1 As Form
         Dim f2 As Form
 
@@ -133,8 +133,8 @@ Public Class VentilationDat
         If Nrm = Nsitu Then
             msg1 = "ﾃﾞｰﾀ入力が終了しました。ﾃﾞｰﾀﾌｧｲﾙを保存しますか！"
 
-            msg = MsgBox(msg1, vbYesNo, "ファイル保存")
-            If msg = vbYes Then
+            FTx = MsgBox(msg1, vbYesNo, "ファイル保存")
+            If FTx = vbYes Then
                 f1 = New SuccsFileSave
                 f1.Show()
                 Me.Close()
@@ -198,14 +198,14 @@ Public Class VentilationDat
 
         ' A cell instance can sit in only one grid position, so each grid gets its own three combo
         ' cells. Every room, including this one, is offered.
-        Dim c31 As New DataGridViewComboBoxCell
-        Dim c32 As New DataGridViewComboBoxCell
-        Dim c2 As New DataGridViewComboBoxCell
-        For [of] = 1 To Nsitu
-            c31.Items.Add(RN([of]))
-            c32.Items.Add(RN([of]))
-            c2.Items.Add(RN([of]))
-        Next [of]
+        Dim c1a As New DataGridViewComboBoxCell
+        Dim c1b As New DataGridViewComboBoxCell
+        Dim c1c As New DataGridViewComboBoxCell
+        For i = 1 To Nsitu
+            c1a.Items.Add(RN(i))
+            c1b.Items.Add(RN(i))
+            c1c.Items.Add(RN(i))
+        Next i
         With DataGridView1
             .Columns.Clear()
             .RowsDefaultCellStyle.BackColor = Color.Empty
@@ -238,9 +238,9 @@ Public Class VentilationDat
         DataGridView1(5, 0).Value = "-"
         ' The neighbour-room pickers occupy row 0 of columns 2-4, above the hourly values for that
         ' room.
-        DataGridView1(2, 0) = c31
-        DataGridView1(3, 0) = c32
-        DataGridView1(4, 0) = c2
+        DataGridView1(2, 0) = c1a
+        DataGridView1(3, 0) = c1b
+        DataGridView1(4, 0) = c1c
         If Jex = 0 Then
             DataGridView1(6, 0).Value = "-"
         Else
@@ -249,12 +249,12 @@ Public Class VentilationDat
 
         Dim c2a As New DataGridViewComboBoxCell
         Dim c2b As New DataGridViewComboBoxCell
-        Dim c33 As New DataGridViewComboBoxCell
-        For [of] = 1 To Nsitu
-            c2a.Items.Add(RN([of]))
-            c2b.Items.Add(RN([of]))
-            c33.Items.Add(RN([of]))
-        Next [of]
+        Dim c2c As New DataGridViewComboBoxCell
+        For i = 1 To Nsitu
+            c2a.Items.Add(RN(i))
+            c2b.Items.Add(RN(i))
+            c2c.Items.Add(RN(i))
+        Next i
         With DataGridView2
             .Columns.Clear()
             .RowsDefaultCellStyle.BackColor = Color.Empty
@@ -285,7 +285,7 @@ Public Class VentilationDat
         DataGridView2(5, 0).Value = "-"
         DataGridView2(2, 0) = c2a
         DataGridView2(3, 0) = c2b
-        DataGridView2(4, 0) = c33
+        DataGridView2(4, 0) = c2c
         If Jex = 0 Then
             DataGridView2(6, 0).Value = "-"
         Else
@@ -295,12 +295,12 @@ Public Class VentilationDat
 
         Dim c3a As New DataGridViewComboBoxCell
         Dim c3b As New DataGridViewComboBoxCell
-        Dim c3 As New DataGridViewComboBoxCell
-        For [of] = 1 To Nsitu
-            c3a.Items.Add(RN([of]))
-            c3b.Items.Add(RN([of]))
-            c3.Items.Add(RN([of]))
-        Next [of]
+        Dim c3c As New DataGridViewComboBoxCell
+        For i = 1 To Nsitu
+            c3a.Items.Add(RN(i))
+            c3b.Items.Add(RN(i))
+            c3c.Items.Add(RN(i))
+        Next i
         With DataGridView3
             .Columns.Clear()
             .RowsDefaultCellStyle.BackColor = Color.Empty
@@ -331,7 +331,7 @@ Public Class VentilationDat
         DataGridView3(5, 0).Value = "-"
         DataGridView3(2, 0) = c3a
         DataGridView3(3, 0) = c3b
-        DataGridView3(4, 0) = c3
+        DataGridView3(4, 0) = c3c
         If Jex = 0 Then
             DataGridView3(6, 0).Value = "-"
         Else
@@ -494,14 +494,14 @@ Public Class VentilationDat
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim f1 As Form
         Dim msg1 As String
-        Dim msg As Integer
+        Dim FTx As Integer
 
         ' The edits are stored before asking. If the user answers No, the form stays open.
         VentilationDatset()
 
         msg1 = "ファイルへ保存しますか？"
-        msg = MsgBox(msg1, vbYesNo, "ファイル保存")
-        If msg = vbYes Then
+        FTx = MsgBox(msg1, vbYesNo, "ファイル保存")
+        If FTx = vbYes Then
             f1 = New SuccsFileSave
             f1.Show()
             Me.Close()

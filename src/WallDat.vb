@@ -49,8 +49,8 @@ Public Class WallDat
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         WallDatset()
-        Dim Form21 As New OperationDat()
-        Form21.Show()
+        Dim frm As New OperationDat()
+        frm.Show()
         Me.Close()
     End Sub
 
@@ -61,15 +61,15 @@ Public Class WallDat
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         WallDatset()
         Nrm = Nrm - 1
-        Dim Form21 As New RoomDat()
-        Form21.Show()
+        Dim frm As New RoomDat()
+        frm.Show()
         Me.Close()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         'メニュー
-        Dim Form21 As New Succsmenu()
-        Form21.Show()
+        Dim frm As New Succsmenu()
+        frm.Show()
         Me.Close()
     End Sub
 

@@ -90,8 +90,8 @@ Public Class Succsmenu
    Private Sub MenuFile3_Click(ByVal sender As System.Object, _
                                ByVal e As System.EventArgs)
       Dim msg As String = "入力データファイルの印刷を実行しますか？"
-      Dim Render As Integer = MsgBox(msg, MsgBoxStyle.YesNo, "印刷確認")
-      If Render = MsgBoxResult.Yes Then DataPrint()
+      Dim FTx As Integer = MsgBox(msg, MsgBoxStyle.YesNo, "印刷確認")
+      If FTx = MsgBoxResult.Yes Then DataPrint()
       Exit Sub
    End Sub
 

@@ -144,8 +144,8 @@ Public Class windowCalc
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         'メニュー
-        Dim Form21 As New Succsmenu()
-        Form21.Show()
+        Dim frm As New Succsmenu()
+        frm.Show()
         Me.Close()
     End Sub
 End Class
