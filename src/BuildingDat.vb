@@ -100,14 +100,12 @@ Public Class BuildingDat
     ''' NameDatSet do not stop the save.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim msg2 As String
-        Dim i, FTx As Integer
+        Dim FTx As Integer
         BuildingDatSpecSet()
         DirectionDatSet()
         NameDatSet()
         earthdatset()
-        msg2 = "ファイルへ保存しますか？"
-        FTx = MsgBox(msg2, MsgBoxStyle.YesNo, "ファイル保存")
+        FTx = MsgBox("ファイルへ保存しますか？", MsgBoxStyle.YesNo, "ファイル保存")
         ' 6 is MsgBoxResult.Yes. The shared values above have already been stored, even when the
         ' answer is No.
         If FTx = 6 Then
@@ -281,7 +279,7 @@ Public Class BuildingDat
             cb3.Items.Add(RN(j))
         Next
 
-        Dim mluse(10) As String, cv As Integer
+        Dim mluse(10) As String
         mluse(1) = "一階"
         mluse(2) = "地下"
 

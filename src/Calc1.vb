@@ -32,10 +32,8 @@ Public Class Calc1
             JTo = 1
             Title = TextBox3.Text
             nissu = Val(TextBox4.Text)
-            Dim s1 As ComboBox = Me.ComboBox1
-            If Not (s1.SelectedIndex() = -1) Then
-                Dim s1Data As String = s1.SelectedItem.ToString
-                DTN = Val(s1Data)
+            If Not (ComboBox1.SelectedIndex() = -1) Then
+                DTN = Val(ComboBox1.SelectedItem.ToString)
             End If
             ' On a continued run, a changed time step goes through dtchange, with dt already
             ' holding the new value.
@@ -44,15 +42,12 @@ Public Class Calc1
                 dtchange()
             End If
             dt = DTN
-            Dim ls1 As ListBox = Me.ListBox1
-            If Not (ls1.SelectedIndex() = -1) Then
-                Dim ls1Data As String = ls1.SelectedItem.ToString
-                Regn = ls1Data
+            If Not (ListBox1.SelectedIndex() = -1) Then
+                Regn = ListBox1.SelectedItem.ToString
             End If
             rLati = Val(TextBox5.Text)
             rLong = Val(TextBox6.Text)
 
-            Dim ch2 As CheckedListBox = Me.CheckedListBox2
             ' Only the first checked item counts. With none checked, the third case (Jhc = 3)
             ' applies. m11 and n11 are passed to Solar and GroundTemp.
             If (CheckedListBox2.GetItemChecked(0) = True) Then
@@ -457,17 +452,15 @@ Public Class Calc1
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim ls1 As ListBox = Me.ListBox1
-        If Not (ls1.SelectedIndex() = -1) Then '選択してなければ代入しない
-            Dim ls1Data As String = ls1.SelectedItem.ToString
-            Regn = ls1Data
+        If Not (ListBox1.SelectedIndex() = -1) Then '選択してなければ代入しない
+            Regn = ListBox1.SelectedItem.ToString
             ' Nregn is the list index. It indexes LatiB and LongB and chooses the weather-file
             ' branch and record.
-            Nregn = Val(ls1.SelectedIndex)
+            Nregn = ListBox1.SelectedIndex
         End If
         ' Sites after index 8 get a placeholder as the third season item. Rebuilding the list
         ' clears all checks, so Button1 falls back to Jhc = 3 until an item is checked again.
-        If (ls1.SelectedIndex > 8) Then
+        If (ListBox1.SelectedIndex > 8) Then
             CheckedListBox2.Items.Clear()
             CheckedListBox2.Items.Add(("暖　房"))
             CheckedListBox2.Items.Add(("冷　房"))
@@ -484,10 +477,8 @@ Public Class Calc1
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        Dim s1 As Single
         ' Implicit string-to-Single conversion. Button1 reads DTN from the combo box again.
-        s1 = ComboBox1.SelectedItem
-        DTN = s1
+        DTN = ComboBox1.SelectedItem
     End Sub
 
     Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
@@ -497,14 +488,12 @@ Public Class Calc1
         TextBox2.Text = Fy
     End Sub
     Private Sub CheckedListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox2.SelectedIndexChanged
-        Dim text As String
         Dim messa As Integer = 0
         Dim k As Integer = CheckedListBox2.SelectedIndex
         ' The warning path leaves the check states unchanged; the mode list below is still
         ' rebuilt.
         If (k = 2 And Nregn > 7) Then
-            text = "指定した地点には中間期データはありません。"
-            messa = MsgBox(text, MsgBoxStyle.OkOnly, "オープンエラー")
+            messa = MsgBox("指定した地点には中間期データはありません。", MsgBoxStyle.OkOnly, "オープンエラー")
 
         ElseIf (messa = 0) Then
             Select Case k
@@ -564,10 +553,8 @@ Public Class Calc1
     End Sub
 
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
-        Dim Jz As Single
         ' Index 0 to 2, in item order, selects the albedo from Albe.
-        Jz = ComboBox3.SelectedIndex
-        Alb = Albe(Jz)
+        Alb = Albe(ComboBox3.SelectedIndex)
     End Sub
 
     Private Sub CheckedListBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox3.SelectedIndexChanged
@@ -584,7 +571,6 @@ Public Class Calc1
         End Select
     End Sub
     Private Sub CheckedListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox1.SelectedIndexChanged
-        Dim k As Integer
         ' Keeps exactly one item checked, the highlighted one. kzz records its index (0 to 2) for
         ' Button1.
         Select Case CheckedListBox1.SelectedIndex

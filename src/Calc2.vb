@@ -15,18 +15,14 @@ Public Class Calc2
     Dim b As String
     Dim ic As Integer
     Dim a As String
-    Dim aa As String
     Dim regn1 As String
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        Dim fn1, fn20, fn21 As Integer
-        Dim fna As String
-        Dim xxu, dxu As String
-        Dim i, es As Integer
+        Dim fn1 As Integer
+        Dim i As Integer
 
-        Dim u As New test
 
         fn1 = FreeFile()
 
@@ -38,8 +34,7 @@ Public Class Calc2
 
         With ComboBox1
             If (.SelectedIndex <> -1) Then
-                xxu = .SelectedItem.ToString
-                DTN = Val(xxu)
+                DTN = Val(.SelectedItem.ToString)
             End If
         End With
 
@@ -53,8 +48,7 @@ Public Class Calc2
         dt = DTN
         With ListBox1
             If (.SelectedIndex <> -1) Then
-                dxu = .SelectedItem.ToString
-                Regn = dxu
+                Regn = .SelectedItem.ToString
             End If
         End With
 
@@ -79,10 +73,7 @@ Public Class Calc2
         End With
 
         If J9 = "Micro" Then
-            Dim spnum As Integer
-
-            spnum = CheckedListBox3.SelectedIndex
-            Select Case spnum
+            Select Case CheckedListBox3.SelectedIndex
                 Case 0
                     tac = "_05"
                 Case 1
@@ -115,14 +106,11 @@ Public Class Calc2
 
         Bzfile = "../../has-Data/" & a
 
-        fna = Bzfile
-
         ic = 0
-        If System.IO.File.Exists(fna) = False Then
-            aa = "ファイル[" & fna & "]は存在しません。該当する気象データファイルをダウンロードし、地域コードを直しましたか？"
+        If System.IO.File.Exists(Bzfile) = False Then
             ' MsgBox returns a nonzero result, so ic > 0 skips every later step of the click. A
             ' missing weather file therefore leaves the form open and writes nothing.
-            ic = MsgBox(aa, , "オープンエラー")
+            ic = MsgBox("ファイル[" & Bzfile & "]は存在しません。該当する気象データファイルをダウンロードし、地域コードを直しましたか？", , "オープンエラー")
         End If
 
 
@@ -564,15 +552,12 @@ Public Class Calc2
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim a1 As String
-
         With ListBox1
 
             If (.SelectedIndex <> -1) Then
 
-                a1 = .SelectedItem.ToString
-                Regn = a1
-                Nregn = Val(.SelectedIndex)
+                Regn = .SelectedItem.ToString
+                Nregn = .SelectedIndex
 
             End If
 
@@ -585,10 +570,7 @@ Public Class Calc2
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
-        Dim a1 As Single
-        a1 = ComboBox1.SelectedItem
-
-        DTN = a1
+        DTN = ComboBox1.SelectedItem
 
     End Sub
 
@@ -672,12 +654,9 @@ Public Class Calc2
 
 
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
-        Dim l As Single
-
-        l = ComboBox3.SelectedIndex
         ' The selected index is used directly as the Albe index. Item order bare ground, road,
         ' grass must match Albe.
-        Alb = Albe(l)
+        Alb = Albe(ComboBox3.SelectedIndex)
 
     End Sub
 

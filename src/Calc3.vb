@@ -29,13 +29,12 @@ Public Class Calc3
     Dim Rspt(100) As String
     Dim b As String
     Dim ic As Integer
-    Dim aa, regn1 As String
+    Dim regn1 As String
     ''' <summary>
     ''' Applies all settings to CoeffCom, loads the weather file for the chosen place and design
     ''' day, then computes solar data and, optionally, ground data.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim hh As Integer
 
         Dim fileNo As Integer
         fileNo = FreeFile()
@@ -49,8 +48,7 @@ Public Class Calc3
 
         With ComboBox1
             If .SelectedIndex <> -1 Then
-                Dim sub1 As String = .SelectedItem.ToString()
-                CoeffCom.DTN = Val(sub1)
+                CoeffCom.DTN = Val(.SelectedItem.ToString())
             End If
         End With
 
@@ -65,8 +63,7 @@ Public Class Calc3
         '地方名の設定
         With ListBox1
             If .SelectedIndex <> -1 Then
-                Dim sub1 As String = .SelectedItem.ToString()
-                CoeffCom.Regn = sub1
+                CoeffCom.Regn = .SelectedItem.ToString()
             End If
         End With
 
@@ -90,9 +87,7 @@ Public Class Calc3
         ' 地盤データと気象データの切り替え 地盤計算と気象データのいずれかを選択するボタンを追加　2009.10.9
         'CheckedListBox4 に アイテムが二つ、EA気象データとOrangeが存在する。アイテム配列の先頭インデックスは０
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-        hh = CheckedListBox4.SelectedIndex
-
-        Select Case hh
+        Select Case CheckedListBox4.SelectedIndex
 
             Case 0          'EA気象データ　地盤計算をしません。　周囲環境を裸地に固定
 
@@ -151,10 +146,9 @@ Public Class Calc3
                 If (File.Exists(Bzfile) = False) Then ic = MsgBox("ファイル" & "[" & Bzfile & "]は存在しません。該当する気象データファイルをダウンロードしましたか？", MsgBoxStyle.OkOnly, "オープンエラー")
             Else
           
-                aa = "ファイル" & "[" & Bzfile & "]は存在しません。該当する気象データファイルをダウンロードしましたか？"
                 ' With OkOnly the box returns 1 (OK), so ic becomes non-zero and the whole read
                 ' and setup block is skipped.
-                ic = MsgBox(aa, MsgBoxStyle.OkOnly, "オープンエラー")
+                ic = MsgBox("ファイル" & "[" & Bzfile & "]は存在しません。該当する気象データファイルをダウンロードしましたか？", MsgBoxStyle.OkOnly, "オープンエラー")
             End If
         End If
 
@@ -431,11 +425,10 @@ Public Class Calc3
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         With ListBox1
             If .SelectedIndex <> -1 Then
-                Dim sub1 As String = .SelectedItem.ToString()
-                CoeffCom.Regn = sub1
+                CoeffCom.Regn = .SelectedItem.ToString()
                 ' Nregn is the list position, which equals the index into spot, LatiB, LongB, Nspt
                 ' and Rspt as loaded.
-                CoeffCom.Nregn = Val((.SelectedIndex))
+                CoeffCom.Nregn = .SelectedIndex
             End If
         End With
 
@@ -446,8 +439,7 @@ Public Class Calc3
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        Dim column As Single = ComboBox1.SelectedItem
-        CoeffCom.DTN = column
+        CoeffCom.DTN = ComboBox1.SelectedItem
     End Sub
 
     Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
@@ -675,9 +667,8 @@ Public Class Calc3
     End Sub
 
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
-        Dim setk As Single = ComboBox3.SelectedIndex
         ' The ComboBox3 position picks the Albe entry; Load starts it at 1.
-        CoeffCom.Alb = CoeffCom.Albe(setk)
+        CoeffCom.Alb = CoeffCom.Albe(ComboBox3.SelectedIndex)
     End Sub
 
     Private Sub CheckedListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox2.SelectedIndexChanged

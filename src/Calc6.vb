@@ -21,7 +21,7 @@ Public Class Calc6
             .Filter = "ファイル(*.*)|*.*|データファイル(*.dat)|*.dat"
             .FilterIndex = 2
             .RestoreDirectory = True
-            .FileName = (Fm)
+            .FileName = Fm
         End With
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Fm = OpenFileDialog1.FileName
@@ -130,7 +130,7 @@ Public Class Calc6
         With SaveFileDialog1
             .Filter = "すべてのファイル(*.*)|*.*|計算結果ファイル(*.csv)|*.csv"
             .FilterIndex = 2    'デフォルトでは、2番目の「*.csv」が選択されている
-            .FileName = (Fy)
+            .FileName = Fy
             .RestoreDirectory = True
             .CreatePrompt = True
             .OverwritePrompt = True
@@ -158,8 +158,7 @@ Public Class Calc6
             nissu = Val(TextBox4.Text)
             With ComboBox1
                 If .SelectedIndex <> (-1) Then
-                    Dim selectedItemString As String = .SelectedItem.ToString()
-                    DTN = Val(selectedItemString)
+                    DTN = Val(.SelectedItem.ToString())
                 End If
             End With
             ' When continuing, dt is updated before dtchange is called, so dtchange sees the new
@@ -171,23 +170,20 @@ Public Class Calc6
             dt = DTN
             With ListBox1
                 If .SelectedIndex <> -1 Then
-                    Dim selectedItemString As String = .SelectedItem.ToString()
-                    Regn = selectedItemString
+                    Regn = .SelectedItem.ToString()
                 End If
             End With
             rLati = Val(TextBox5.Text)
             rLong = Val(TextBox6.Text)
             ' This path is relative to the working directory. The weather file is named after the
             ' selected location.
-            Dim uriage2 As String = String.Format(Wfile, Regn)
-            Dim filePath2 As String = uriage2
-            If System.IO.File.Exists(filePath2) Then
-                System.Windows.Forms.MessageBox.Show("ファイル[" & filePath2 & "]は存在します。計算はOKです")
+            Dim Bzfile As String = String.Format(Wfile, Regn)
+            If System.IO.File.Exists(Bzfile) Then
+                System.Windows.Forms.MessageBox.Show("ファイル[" & Bzfile & "]は存在します。計算はOKです")
             Else
-                Dim messeage2 As String = "ファイル[" & filePath2 & "]は存在しません。地域を選定し直ししますか？"
                 ' An OkOnly box always returns OK, which is nonzero, so the calculation below runs
                 ' only when the weather file exists.
-                ans = MsgBox(messeage2, MsgBoxStyle.OkOnly, "オープンエラー")
+                ans = MsgBox("ファイル[" & Bzfile & "]は存在しません。地域を選定し直ししますか？", MsgBoxStyle.OkOnly, "オープンエラー")
             End If
             If ans = 0 Then
                 mm1 = Val(TextBox7.Text)
@@ -255,9 +251,8 @@ Public Class Calc6
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         With ListBox1
             If .SelectedIndex <> (-1) Then
-                Dim selectedItemString As String = .SelectedItem.ToString()
-                Regn = selectedItemString
-                Nregn = Val(.SelectedIndex)
+                Regn = .SelectedItem.ToString()
+                Nregn = .SelectedIndex
             End If
         End With
         TextBox5.Text = LatiB(Nregn)
@@ -265,10 +260,8 @@ Public Class Calc6
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        Dim selectedVal As Single
         ' The item is a string such as "0.25" and is converted to Single here.
-        selectedVal = ComboBox1.SelectedItem
-        DTN = selectedVal
+        DTN = ComboBox1.SelectedItem
 
     End Sub
 
@@ -398,10 +391,8 @@ Public Class Calc6
     End Sub
 
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
-        Dim selectedVal As Single
-        selectedVal = ComboBox3.SelectedIndex
         ' Index 0–2 picks the albedo for the surroundings.
-        Alb = Albe(selectedVal)
+        Alb = Albe(ComboBox3.SelectedIndex)
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)

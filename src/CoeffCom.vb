@@ -1041,7 +1041,7 @@ Module CoeffCom
         'j = 空調室所在地の標準時間による累積日数の計算
         '---つまり元旦から何日目か？
         '
-        j = 30 * Int(m1 - 1) + Int((m1 + Int(m1 / 8)) / 2) - Int((m1 + 7) / 10) + n1
+        j = 30 * (m1 - 1) + Int((m1 + Int(m1 / 8)) / 2) - Int((m1 + 7) / 10) + n1
 
 
         ' p = theta0, PAI = PI
@@ -1186,7 +1186,7 @@ Module CoeffCom
     Public Sub Unitfunction(ByVal Nrm As Integer, ByVal Nkk As Integer, ByVal codi As Integer)
 
         Dim k As Integer
-        Dim bemf, fa2 As Single
+        Dim bemf As Single
         Dim tat(10), tab(10), tae, tan, tao, taq As Single
 
         For k = 1 To 10
@@ -1272,10 +1272,8 @@ Module CoeffCom
                 XK(Lw, k) = 0.0
                 XJ(Lw, k) = 0.0
             Else
-                fa2 = BK(Lw, k)
-                XK(Lw, k) = fnx(fa2, bemf, dt)
-                fa2 = BJ(Lw, k)
-                XJ(Lw, k) = fnx(fa2, bemf, dt)
+                XK(Lw, k) = fnx(BK(Lw, k), bemf, dt)
+                XJ(Lw, k) = fnx(BJ(Lw, k), bemf, dt)
                 XY(No(Lw)) = XY(No(Lw)) + XJ(Lw, k)
                 XOJ(Lw) = XOJ(Lw) + XJ(Lw, k)
                 X1J(Lw) = X1J(Lw) + XJ(Lw, k)
@@ -1292,7 +1290,7 @@ Module CoeffCom
     ''' </summary>
     Sub dtchange()
         Dim k As Integer
-        Dim bemf, fa2 As Single
+        Dim bemf As Single
         For k = 1 To Nsitu
             XY(k) = 0.0
         Next k
@@ -1309,10 +1307,8 @@ Module CoeffCom
                     XK(Lw, k) = 0.0
                     XJ(Lw, k) = 0.0
                 Else
-                    fa2 = BK(Lw, k)
-                    XK(Lw, k) = fnx(fa2, bemf, dt)
-                    fa2 = BJ(Lw, k)
-                    XJ(Lw, k) = fnx(fa2, bemf, dt)
+                    XK(Lw, k) = fnx(BK(Lw, k), bemf, dt)
+                    XJ(Lw, k) = fnx(BJ(Lw, k), bemf, dt)
                     XY(No(Lw)) = XY(No(Lw)) + XJ(Lw, k)
                     XOJ(Lw) = XOJ(Lw) + XJ(Lw, k)
                     X1J(Lw) = X1J(Lw) + XJ(Lw, k)
@@ -1409,7 +1405,6 @@ Module CoeffCom
         Dim aam, bam, amm, bmm, b3m, c_c, tba, ap As Single
         Dim r, phx, tzg, Zn, tmmc, tmmd, ram, rho As Single
         Dim tSoil As String
-        Dim Unit1(10) As String
         Dim k, j, m, nday As Integer
 
         m = 1
@@ -1447,7 +1442,7 @@ Module CoeffCom
 
                 ' The day number is 1 for 1 January, 32 for 1 February and 214 for 1 August.
                 ' So tzg is 0 on 1 August and counts hours from there.
-                nday = 30 * Int(m1 - 1) + Int((m1 + Int(m1 / 8)) / 2) - Int((m1 + 7) / 10) + n1
+                nday = 30 * (m1 - 1) + Int((m1 + Int(m1 / 8)) / 2) - Int((m1 + 7) / 10) + n1
                 tzg = 24 * (nday - 214)
 
                 If Ichi(k) = "一階" Then

@@ -230,7 +230,7 @@ Public Class HeatgainDat
         ' RN(Nrm) supplies the room name shown in the title label.
         Label1.Text = RN(Nrm) & " 室の室内発生熱データの入力"
         Label2.Visible = 1
-        Dim dwd(), thum() As Integer
+        Dim dwd() As Integer
 
         If JBldg = 0 Then
             Label4.Text = "照明電力(W/㎡)"
@@ -274,7 +274,6 @@ Public Class HeatgainDat
         n = {"時間", " 平　日  (第一)", "休日/土 (第二)", " 日　曜  (第三)"}
         m = {"時間", "冬期 ﾓｰﾄﾞ", "夏期 ﾓｰﾄﾞ", " 休日 ﾓｰﾄﾞ"}
         dwd = {60, 60, 60, 60}
-        thum = {60, 60, 60, 60}
         '**********
 
         With DataGridView1
@@ -456,8 +455,8 @@ Public Class HeatgainDat
 
         Select Case hti.Type
             Case DataGridViewHitTestType.Cell
-                tag1 = Val(hti.ColumnIndex)
-                tag2 = Val(hti.RowIndex)
+                tag1 = hti.ColumnIndex
+                tag2 = hti.RowIndex
                 Bb = Val(DataGridView1(hti.ColumnIndex, hti.RowIndex).Value)
         End Select
     End Sub
@@ -468,8 +467,8 @@ Public Class HeatgainDat
 
         Select Case hti.Type
             Case DataGridViewHitTestType.Cell
-                tag1 = Val(hti.ColumnIndex)
-                tag2 = Val(hti.RowIndex)
+                tag1 = hti.ColumnIndex
+                tag2 = hti.RowIndex
                 Bb = Val(DataGridView2(hti.ColumnIndex, hti.RowIndex).Value)
         End Select
     End Sub
@@ -479,8 +478,8 @@ Public Class HeatgainDat
 
         Select Case hti.Type
             Case DataGridViewHitTestType.Cell
-                tag1 = Val(hti.ColumnIndex)
-                tag2 = Val(hti.RowIndex)
+                tag1 = hti.ColumnIndex
+                tag2 = hti.RowIndex
                 Bb = Val(DataGridView3(hti.ColumnIndex, hti.RowIndex).Value)
         End Select
     End Sub
@@ -494,8 +493,8 @@ Public Class HeatgainDat
 
         Select Case hti.Type
             Case DataGridViewHitTestType.Cell
-                jx = Val(hti.ColumnIndex)
-                jy = Val(hti.RowIndex)
+                jx = hti.ColumnIndex
+                jy = hti.RowIndex
                 jgrid = 1
         End Select
     End Sub
@@ -505,8 +504,8 @@ Public Class HeatgainDat
 
         Select Case hti.Type
             Case DataGridViewHitTestType.Cell
-                jx = Val(hti.ColumnIndex)
-                jy = Val(hti.RowIndex)
+                jx = hti.ColumnIndex
+                jy = hti.RowIndex
                 jgrid = 2
         End Select
     End Sub
@@ -517,8 +516,8 @@ Public Class HeatgainDat
 
         Select Case hti.Type
             Case DataGridViewHitTestType.Cell
-                jx = Val(hti.ColumnIndex)
-                jy = Val(hti.RowIndex)
+                jx = hti.ColumnIndex
+                jy = hti.RowIndex
                 jgrid = 3
         End Select
     End Sub
@@ -562,10 +561,9 @@ Public Class HeatgainDat
         ' arrays already hold the entries.
         Call HeatgainDatset()
 
-        Dim sMsg As String = "ファイルへ保存しますか？"
         Dim iRes As Integer
 
-        iRes = MsgBox(sMsg, MsgBoxStyle.YesNo, "ファイル保存")
+        iRes = MsgBox("ファイルへ保存しますか？", MsgBoxStyle.YesNo, "ファイル保存")
 
 
         If iRes = vbYes Then

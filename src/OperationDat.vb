@@ -356,8 +356,8 @@ Public Class OperationDat
     Private Sub DataGridView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDown
         Dim result As DataGridView.HitTestInfo = Me.DataGridView1.HitTest(e.X, e.Y)
         If result.Type = DataGridViewHitTestType.Cell Then
-            tag1 = Val(result.ColumnIndex)
-            tag2 = Val(result.RowIndex)
+            tag1 = result.ColumnIndex
+            tag2 = result.RowIndex
             ' Bb is the Val of the text, so a blank or non-numeric source cell copies 0, which is
             ' saved as 0 and shown blank when the screen is next opened.
             Bb = Val(DataGridView1(result.ColumnIndex, result.RowIndex).Value)
@@ -366,8 +366,8 @@ Public Class OperationDat
     Private Sub DataGridView2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView2.MouseDown
         Dim result As DataGridView.HitTestInfo = Me.DataGridView2.HitTest(e.X, e.Y)
         If result.Type = DataGridViewHitTestType.Cell Then
-            tag1 = Val(result.ColumnIndex)
-            tag2 = Val(result.RowIndex)
+            tag1 = result.ColumnIndex
+            tag2 = result.RowIndex
             Bb = Val(DataGridView2(result.ColumnIndex, result.RowIndex).Value)
         End If
     End Sub
@@ -375,8 +375,8 @@ Public Class OperationDat
     Private Sub DataGridView1_Mouseclick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseClick
         Dim result As DataGridView.HitTestInfo = Me.DataGridView1.HitTest(e.X, e.Y)
         If result.Type = DataGridViewHitTestType.Cell Then
-            jx = Val(result.ColumnIndex)
-            jy = Val(result.RowIndex)
+            jx = result.ColumnIndex
+            jy = result.RowIndex
             ' jgrid picks which grid Button5 writes into. Bb is copied as is, so a value taken
             ' from one grid can be written into the other.
             jgrid = 1
@@ -385,8 +385,8 @@ Public Class OperationDat
     Private Sub DataGridView2_Mouseclick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView2.MouseClick
         Dim result As DataGridView.HitTestInfo = Me.DataGridView2.HitTest(e.X, e.Y)
         If result.Type = DataGridViewHitTestType.Cell Then
-            jx = Val(result.ColumnIndex)
-            jy = Val(result.RowIndex)
+            jx = result.ColumnIndex
+            jy = result.RowIndex
             jgrid = 2
         End If
     End Sub
@@ -424,13 +424,11 @@ Public Class OperationDat
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim fra As String
         Dim FTx As Integer
         ' The values are saved before the question is asked, so answering No keeps this form open
         ' but the arrays already hold the new values.
         OperationDatset()
-        fra = "ファイルへ保存しますか？"
-        FTx = MsgBox(fra, MsgBoxStyle.YesNo, "ファイル保存")
+        FTx = MsgBox("ファイルへ保存しますか？", MsgBoxStyle.YesNo, "ファイル保存")
         If FTx = vbYes Then
             ' ファイル処理化
             Dim frm As New SuccsFileSave()

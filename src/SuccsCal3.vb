@@ -207,8 +207,7 @@ Public Class SuccsCal3
                     Input(fileNo, iHoliday(i))
                 Loop
 
-                Dim fileNumber() As Integer = {fileNo}
-                FileClose(fileNumber)
+                FileClose(fileNo)
 
                 CoeffCom.CP(0) = CoeffCom.Temp(0, 1, 24) : CoeffCom.CIP(0) = CoeffCom.Temp(0, 1, 24)
                 Result1()
@@ -365,8 +364,6 @@ Public Class SuccsCal3
         ' the day's season code Jhc.
         Dim i, j, nq As Integer
         Dim dum As Single
-        Dim fileNo As Integer
-        fileNo = FreeFile()
         j = (CoeffCom.nisu - 1) * 7 + 1
         '　データの読み込み
         Using reader As New System.IO.StreamReader(Dfile)
@@ -433,10 +430,6 @@ Public Class SuccsCal3
         Dim Dfile As String = "../../hasH-Data\" & CoeffCom.Regn & "_Si.hasH"
         Dim i, j, nq As Integer
         Dim dum As Single
-        Dim line2 As String
-
-        Dim fileNo As Integer
-        fileNo = FreeFile()
 
         j = (CoeffCom.nisu - 1) * 7 + 2
         '　データの読み込み
@@ -444,18 +437,17 @@ Public Class SuccsCal3
             nq = 1
             Do While Not reader.EndOfStream
                 Dim line As String = reader.ReadLine()
-                line2 = line
 
                 'jが外気温時刻別
                 If nq = j Then
                     For i = 1 To 24
                         ' Four characters per hour, with hour i at column 4i − 3, read as tenths
                         ' with no offset. "0223" gives 22.3 and "-050" gives −5.0.
-                        CoeffCom.Temp(0, 1, i) = (Val(Mid(line2, i * 4 - 3, 4)) / 10.0)
+                        CoeffCom.Temp(0, 1, i) = (Val(Mid(line, i * 4 - 3, 4)) / 10.0)
                     Next i
                     ' Month at columns 99–100, day at 101–102, and k1 at 103.
-                    CoeffCom.m1 = Val(Mid(line2, 99, 2)) : CoeffCom.n1 = Val(Mid(line2, 101, 2))
-                    k1 = Val(Mid(line2, 103, 1))
+                    CoeffCom.m1 = Val(Mid(line, 99, 2)) : CoeffCom.n1 = Val(Mid(line, 101, 2))
+                    k1 = Val(Mid(line, 103, 1))
                     CoeffCom.Jhc = 3
                     If CoeffCom.nisu <= CoeffCom.NheatEnd Or CoeffCom.nisu > CoeffCom.NheatStart Then
                         CoeffCom.Jhc = 1
@@ -466,7 +458,7 @@ Public Class SuccsCal3
                 End If
                 If nq = j + 1 Then
                     For i = 1 To 24
-                        dum = (Val(Mid(line2, i * 4 - 3, 4)) / 10.0)
+                        dum = (Val(Mid(line, i * 4 - 3, 4)) / 10.0)
                         CoeffCom.OHumid(i) = dum
                         CoeffCom.Ft(i) = dum * 760 / (dum + 622)      '絶対湿度から蒸気圧へ変換
                     Next i
@@ -474,12 +466,12 @@ Public Class SuccsCal3
                 If nq = j + 2 Then
                     For i = 1 To 24
                         ' Scaled by 2.78, e.g. "0100" gives 278.
-                        CoeffCom.Dn(i) = Val(Mid(line2, i * 4 - 3, 4)) * 2.78
+                        CoeffCom.Dn(i) = Val(Mid(line, i * 4 - 3, 4)) * 2.78
                     Next i
                 End If
                 If nq = j + 3 Then
                     For i = 1 To 24
-                        CoeffCom.Sh(i) = Val(Mid(line2, i * 4 - 3, 4)) * 2.78
+                        CoeffCom.Sh(i) = Val(Mid(line, i * 4 - 3, 4)) * 2.78
                     Next i
                     Exit Do
                 End If
@@ -635,8 +627,7 @@ Public Class SuccsCal3
         End If
 
         'ファイルのクローズ
-        Dim fileNumber() As Integer = {nfile}
-        FileClose(fileNumber)
+        FileClose(nfile)
     End Sub
     '
     Sub GausCalc()
@@ -954,8 +945,7 @@ Public Class SuccsCal3
         Next i
         WriteLine(fileNo, "顕熱負荷", "潜熱負荷", "日射", "発生熱")
 
-        Dim fileNumber() As Integer = {fileNo}
-        FileClose(fileNumber)
+        FileClose(fileNo)
     End Sub
     '
     Sub result2()
@@ -1048,8 +1038,7 @@ Public Class SuccsCal3
             If CoeffCom.Hsum > CoeffCom.Hmax Then CoeffCom.Hmax = CoeffCom.Hsum
         Next k
 
-        Dim fileNumber() As Integer = {fileNo}
-        FileClose(fileNumber)
+        FileClose(fileNo)
     End Sub
     '
     Sub result3()
@@ -1120,8 +1109,7 @@ Public Class SuccsCal3
 
         PrintLine(fileNo, line1)
 
-        Dim fileNumber() As Integer = {fileNo}
-        FileClose(fileNumber)
+        FileClose(fileNo)
     End Sub
     '
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -1439,8 +1427,8 @@ Public Class SuccsCal3
                     End If
                     If CoeffCom.RHum(i, kj(i), CoeffCom.Khour) = 0 Then CoeffCom.Jch(i) = 1
 
-                    'CoeffCom.Human(i) = 人数, dHuman = 活動値
-                    Call Oqupant(CType(i, Integer), CoeffCom.CP(i))
+                    'Human(i) = 人数, dHuman = 活動値
+                    Call Oqupant(i, CoeffCom.CP(i))
 
                 Next i
                 '
@@ -2077,7 +2065,7 @@ Public Class SuccsCal3
         WS(Nl) = 0
         If CoeffCom.Human(Nl) > 0 Then
             Dim qa, qb As Single
-            Dim No, kq As Integer
+            Dim kq As Integer
             ' Work class Kwork + 1. Hours 1–6 and 23–24 always use class 1.
             kq = CoeffCom.Kwork(Nl) + 1
             If CoeffCom.Khour <= 6 Or CoeffCom.Khour >= 23 Then

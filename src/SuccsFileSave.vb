@@ -27,12 +27,11 @@ Public Class SuccsFileSave
                     '拡張子とファイル名を分離
                     CoeffCom.FileName(Fm, fb)
                     Fw = fb & ".wal" ' ｛"w""a""l"｝
-                    Dim fileName As String = Fw
 
                     ' Any existing companion file with this name is deleted before DfileOut writes
                     ' Fm and Fw.
-                    If System.IO.File.Exists(fileName) Then
-                        Dim objFile As New System.IO.FileInfo(fileName)
+                    If System.IO.File.Exists(Fw) Then
+                        Dim objFile As New System.IO.FileInfo(Fw)
                         objFile.Delete()
                     End If
                     DfileOut(Fm, Fw)

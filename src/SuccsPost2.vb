@@ -6,7 +6,6 @@ Public Class SuccsPost2
     Dim Kday As Integer
     Dim Leng As Single
     Dim Nis As Integer
-    Dim Aaaa As Single
     Dim dummy As String
     Dim dispText As String
     Dim Nhi As Integer
@@ -48,7 +47,6 @@ Public Class SuccsPost2
         Dim Kx As Integer
         Dim y As Integer
         Dim y2 As Integer
-        Dim pPen As Pen
         Dim nn As Integer
         Dim ZZ As Single
         Dim hs2 As Single
@@ -61,7 +59,6 @@ Public Class SuccsPost2
         ' This uWatp is local and starts at zero on each call, so the first hour of each day
         ' starts from zero. The form-level value set in Load is not used here.
         Dim uWatp As Single
-        pPen = New Pen(Color.Black, 1)
 
         For m = 1 To 24
 
@@ -325,8 +322,6 @@ Public Class SuccsPost2
     ''' which depends on zeta and colorx.
     ''' </summary>
     Private Sub AxisDraw2(ByRef g As Graphics, ByRef ojpGr As Graphics, ByRef GR As Graphics)
-        Dim Y As Single
-        Dim nn As Integer
         Dim ypoint As Single
         Dim rightpoint As Single
         '-----------------------------2011/9/14 

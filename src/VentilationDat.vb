@@ -121,7 +121,6 @@ Public Class VentilationDat
     ''' form is RoomDat.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim msg1 As String
         Dim FTx As Integer
         Dim f1 As Form
         Dim f2 As Form
@@ -131,9 +130,7 @@ Public Class VentilationDat
         VentilationDatset()
 
         If Nrm = Nsitu Then
-            msg1 = "ﾃﾞｰﾀ入力が終了しました。ﾃﾞｰﾀﾌｧｲﾙを保存しますか！"
-
-            FTx = MsgBox(msg1, vbYesNo, "ファイル保存")
+            FTx = MsgBox("ﾃﾞｰﾀ入力が終了しました。ﾃﾞｰﾀﾌｧｲﾙを保存しますか！", vbYesNo, "ファイル保存")
             If FTx = vbYes Then
                 f1 = New SuccsFileSave
                 f1.Show()
@@ -161,7 +158,6 @@ Public Class VentilationDat
     End Sub
 
     Private Sub VentilationDat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim room As String
         Dim room1 As String
         Dim hdr() As String
 
@@ -190,8 +186,7 @@ Public Class VentilationDat
 
         ' CInt rounds to the nearest integer, with halves going to even. For example, Sf 20.5 × Hc
         ' 2.7 = 55.35 shows as 55.
-        room = Str(CInt(Sf(Nrm) * Hc(Nrm)))
-        Label7.Text = RN(Nrm) & "室の容積=" & room & " m3"
+        Label7.Text = RN(Nrm) & "室の容積=" & Str(CInt(Sf(Nrm) * Hc(Nrm))) & " m3"
 
         hdr = {"", "隙間換気 回/h", "隣室1", "隣室2", "隣室3", " ", room1}
         Dim colWidth() As Integer = {58, 58, 50, 50, 50, 5, 85}
@@ -382,8 +377,8 @@ Public Class VentilationDat
 
         c = Me.DataGridView1.HitTest(e.X, e.Y)
         If c.Type = DataGridViewHitTestType.Cell Then
-            tag1 = Val(c.ColumnIndex)
-            tag2 = Val(c.RowIndex)
+            tag1 = c.ColumnIndex
+            tag2 = c.RowIndex
             ' Val turns any non-numeric text into 0, including a room name picked in row 0.
             Bb = Val(DataGridView1(c.ColumnIndex, c.RowIndex).Value)
         End If
@@ -394,8 +389,8 @@ Public Class VentilationDat
 
         c = Me.DataGridView2.HitTest(e.X, e.Y)
         If c.Type = DataGridViewHitTestType.Cell Then
-            tag1 = Val(c.ColumnIndex)
-            tag2 = Val(c.RowIndex)
+            tag1 = c.ColumnIndex
+            tag2 = c.RowIndex
             Bb = Val(DataGridView2(c.ColumnIndex, c.RowIndex).Value)
         End If
     End Sub
@@ -405,8 +400,8 @@ Public Class VentilationDat
 
         c = Me.DataGridView3.HitTest(e.X, e.Y)
         If c.Type = DataGridViewHitTestType.Cell Then
-            tag1 = Val(c.ColumnIndex)
-            tag2 = Val(c.RowIndex)
+            tag1 = c.ColumnIndex
+            tag2 = c.RowIndex
             Bb = Val(DataGridView3(c.ColumnIndex, c.RowIndex).Value)
         End If
     End Sub
@@ -420,8 +415,8 @@ Public Class VentilationDat
 
         c = Me.DataGridView1.HitTest(e.X, e.Y)
         If c.Type = DataGridViewHitTestType.Cell Then
-            jx = Val(c.ColumnIndex)
-            jy = Val(c.RowIndex)
+            jx = c.ColumnIndex
+            jy = c.RowIndex
             jgrid = 1
         End If
     End Sub
@@ -431,8 +426,8 @@ Public Class VentilationDat
 
         c = Me.DataGridView2.HitTest(e.X, e.Y)
         If c.Type = DataGridViewHitTestType.Cell Then
-            jx = Val(c.ColumnIndex)
-            jy = Val(c.RowIndex)
+            jx = c.ColumnIndex
+            jy = c.RowIndex
             jgrid = 2
         End If
     End Sub
@@ -442,8 +437,8 @@ Public Class VentilationDat
 
         c = Me.DataGridView3.HitTest(e.X, e.Y)
         If c.Type = DataGridViewHitTestType.Cell Then
-            jx = Val(c.ColumnIndex)
-            jy = Val(c.RowIndex)
+            jx = c.ColumnIndex
+            jy = c.RowIndex
             jgrid = 3
         End If
     End Sub
@@ -493,14 +488,12 @@ Public Class VentilationDat
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim f1 As Form
-        Dim msg1 As String
         Dim FTx As Integer
 
         ' The edits are stored before asking. If the user answers No, the form stays open.
         VentilationDatset()
 
-        msg1 = "ファイルへ保存しますか？"
-        FTx = MsgBox(msg1, vbYesNo, "ファイル保存")
+        FTx = MsgBox("ファイルへ保存しますか？", vbYesNo, "ファイル保存")
         If FTx = vbYes Then
             f1 = New SuccsFileSave
             f1.Show()

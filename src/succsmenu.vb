@@ -26,7 +26,6 @@ Public Class Succsmenu
       OpenFileDialog1.FilterIndex = 2
       OpenFileDialog1.FileName = CoeffCom.Fm
       OpenFileDialog1.ShowDialog()
-      Dim fname As String = OpenFileDialog1.FileName
    End Sub
 
    Private Sub SuccsMenu_Load(ByVal sender As System.Object, _
@@ -41,11 +40,9 @@ Public Class Succsmenu
       Dim Title3 = "計算結果を1時間毎に"
       Dim Title4 = "CSVファイルに出力"
       Dim Enter As String = ControlChars.CrLf
-      Dim Title As String = ""
       ' Lines are joined with CrLf so the centred label shows one phrase per line, with blank
       ' lines between groups.
-      Title &= Enter & Title0 & Enter & Enter & Title1 & Enter & Title2
-      Label1.Text = Title & Enter & Enter & Title3 & Enter & Title4
+      Label1.Text = Enter & Title0 & Enter & Enter & Title1 & Enter & Title2 & Enter & Enter & Title3 & Enter & Title4
       ' Cumulative days before each month of a non-leap year: Ndays(m) counts the days before
       ' month m, and Ndays(13) = 365 closes the year. Example: 1 March is day Ndays(3) + 1 = 60.
       CoeffCom.Ndays(1) = 0 : CoeffCom.Ndays(2) = 31 : CoeffCom.Ndays(3) = 59
@@ -89,8 +86,7 @@ Public Class Succsmenu
 
    Private Sub MenuFile3_Click(ByVal sender As System.Object, _
                                ByVal e As System.EventArgs)
-      Dim msg As String = "入力データファイルの印刷を実行しますか？"
-      Dim FTx As Integer = MsgBox(msg, MsgBoxStyle.YesNo, "印刷確認")
+      Dim FTx As Integer = MsgBox("入力データファイルの印刷を実行しますか？", MsgBoxStyle.YesNo, "印刷確認")
       If FTx = MsgBoxResult.Yes Then DataPrint()
       Exit Sub
    End Sub
