@@ -106,9 +106,8 @@ Public Class BuildingDat
         NameDatSet()
         earthdatset()
         FTx = MsgBox("ファイルへ保存しますか？", MsgBoxStyle.YesNo, "ファイル保存")
-        ' 6 is MsgBoxResult.Yes. The shared values above have already been stored, even when the
-        ' answer is No.
-        If FTx = 6 Then
+        ' The shared values above have already been stored, even when the answer is No.
+        If FTx = vbYes Then
             Dim frmU As New SuccsFileSave()   '子フォームを定義 
             frmU.Show()    ' 子フォームを表示 
             Me.Close()

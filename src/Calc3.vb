@@ -407,7 +407,7 @@ Public Class Calc3
 
         ' Selecting item 0 fires the ListBox1 handler, which sets Nregn and fills latitude and
         ' longitude, so the list must be loaded first.
-        ListBox1.SetSelected(0, 1)                             '地方：釧路を設定
+        ListBox1.SetSelected(0, True)                          '地方：釧路を設定
 
         CheckedListBox3.SetItemCheckState(0, CheckState.Checked)
         CheckedListBox4.SetItemCheckState(1, CheckState.Checked)

@@ -1045,7 +1045,7 @@ Module CoeffCom
 
 
         ' p = theta0, PAI = PI
-        p = 0.017167158F * j
+        p = 2 * pai / 366 * j
         'sinD
         Dec = 0.362 - 23.25 * Math.Cos(p + 0.153) - 0.337 * Math.Cos(2 * p + 0.207) - 0.185 * Math.Cos(3 * p + 0.62)
         ' Dec is in degrees until this line. p is the day angle, j × 2π/366.
@@ -1074,7 +1074,7 @@ Module CoeffCom
                 Cosa = (Sinh * Math.Sin(rLati * rd) - Math.Sin(Dec)) / Cosh / Math.Cos(rLati * rd)
                 ' This is arccos via arctangent, giving an azimuth from 0 to π. It is negated
                 ' for morning hours (T < 0).
-                AL(mm) = -Math.Atan(Cosa / Math.Sqrt(-Cosa * Cosa + 1)) + 1.5707950592041016
+                AL(mm) = -Math.Atan(Cosa / Math.Sqrt(-Cosa * Cosa + 1)) + pai / 2
                 If T < 0 Then AL(mm) = -AL(mm)
 
                 ' -------------------Dn,Shの求め方----------------------------------2006.4.22修正

@@ -244,27 +244,27 @@ Public Class HeatgainDat
 
         Select Case JTs(Nrm)
             Case 0
-                CheckedListBox1.SetItemCheckState(0, 1)
-                CheckedListBox1.SetItemCheckState(1, 0)
-                CheckedListBox1.SetItemCheckState(2, 0)
+                CheckedListBox1.SetItemCheckState(0, CheckState.Checked)
+                CheckedListBox1.SetItemCheckState(1, CheckState.Unchecked)
+                CheckedListBox1.SetItemCheckState(2, CheckState.Unchecked)
             Case 1
-                CheckedListBox1.SetItemCheckState(1, 1)
-                CheckedListBox1.SetItemCheckState(0, 0)
-                CheckedListBox1.SetItemCheckState(2, 0)
+                CheckedListBox1.SetItemCheckState(1, CheckState.Checked)
+                CheckedListBox1.SetItemCheckState(0, CheckState.Unchecked)
+                CheckedListBox1.SetItemCheckState(2, CheckState.Unchecked)
             Case 2
-                CheckedListBox1.SetItemCheckState(2, 1)
-                CheckedListBox1.SetItemCheckState(0, 0)
-                CheckedListBox1.SetItemCheckState(1, 0)
+                CheckedListBox1.SetItemCheckState(2, CheckState.Checked)
+                CheckedListBox1.SetItemCheckState(0, CheckState.Unchecked)
+                CheckedListBox1.SetItemCheckState(1, CheckState.Unchecked)
         End Select
         Select Case JHs(Nrm)
             Case 0
-                CheckedListBox1.SetItemCheckState(0, 1)
-                CheckedListBox1.SetItemCheckState(1, 0)
+                CheckedListBox1.SetItemCheckState(0, CheckState.Checked)
+                CheckedListBox1.SetItemCheckState(1, CheckState.Unchecked)
 
             Case 1
 
-                CheckedListBox1.SetItemCheckState(1, 1)
-                CheckedListBox1.SetItemCheckState(0, 0)
+                CheckedListBox1.SetItemCheckState(1, CheckState.Checked)
+                CheckedListBox1.SetItemCheckState(0, CheckState.Unchecked)
 
         End Select
 
@@ -392,17 +392,17 @@ Public Class HeatgainDat
     Private Sub CheckedListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox1.SelectedIndexChanged
         Select Case CheckedListBox1.SelectedIndex
             Case 0
-                CheckedListBox1.SetItemCheckState(0, 1)
-                CheckedListBox1.SetItemCheckState(1, 0)
-                CheckedListBox1.SetItemCheckState(2, 0)
+                CheckedListBox1.SetItemCheckState(0, CheckState.Checked)
+                CheckedListBox1.SetItemCheckState(1, CheckState.Unchecked)
+                CheckedListBox1.SetItemCheckState(2, CheckState.Unchecked)
             Case 1
-                CheckedListBox1.SetItemCheckState(1, 1)
-                CheckedListBox1.SetItemCheckState(0, 0)
-                CheckedListBox1.SetItemCheckState(2, 0)
+                CheckedListBox1.SetItemCheckState(1, CheckState.Checked)
+                CheckedListBox1.SetItemCheckState(0, CheckState.Unchecked)
+                CheckedListBox1.SetItemCheckState(2, CheckState.Unchecked)
             Case 2
-                CheckedListBox1.SetItemCheckState(2, 1)
-                CheckedListBox1.SetItemCheckState(0, 0)
-                CheckedListBox1.SetItemCheckState(1, 0)
+                CheckedListBox1.SetItemCheckState(2, CheckState.Checked)
+                CheckedListBox1.SetItemCheckState(0, CheckState.Unchecked)
+                CheckedListBox1.SetItemCheckState(1, CheckState.Unchecked)
         End Select
     End Sub
     ''' <summary>
@@ -413,35 +413,35 @@ Public Class HeatgainDat
 
         Select Case CheckedListBox2.SelectedIndex
             Case 0
-                CheckedListBox2.SetItemCheckState(0, 1)
-                CheckedListBox2.SetItemCheckState(1, 0)
-                CheckedListBox2.SetItemCheckState(2, 0)
-                CheckedListBox2.SetItemCheckState(3, 0)
-                CheckedListBox2.SetItemCheckState(4, 0)
+                CheckedListBox2.SetItemCheckState(0, CheckState.Checked)
+                CheckedListBox2.SetItemCheckState(1, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(2, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(3, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(4, CheckState.Unchecked)
             Case 1
-                CheckedListBox2.SetItemCheckState(0, 0)
-                CheckedListBox2.SetItemCheckState(1, 1)
-                CheckedListBox2.SetItemCheckState(2, 0)
-                CheckedListBox2.SetItemCheckState(3, 0)
-                CheckedListBox2.SetItemCheckState(4, 0)
+                CheckedListBox2.SetItemCheckState(0, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(1, CheckState.Checked)
+                CheckedListBox2.SetItemCheckState(2, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(3, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(4, CheckState.Unchecked)
             Case 2
-                CheckedListBox2.SetItemCheckState(0, 0)
-                CheckedListBox2.SetItemCheckState(1, 0)
-                CheckedListBox2.SetItemCheckState(2, 1)
-                CheckedListBox2.SetItemCheckState(3, 0)
-                CheckedListBox2.SetItemCheckState(4, 0)
+                CheckedListBox2.SetItemCheckState(0, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(1, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(2, CheckState.Checked)
+                CheckedListBox2.SetItemCheckState(3, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(4, CheckState.Unchecked)
             Case 3
-                CheckedListBox2.SetItemCheckState(0, 0)
-                CheckedListBox2.SetItemCheckState(1, 0)
-                CheckedListBox2.SetItemCheckState(2, 0)
-                CheckedListBox2.SetItemCheckState(3, 1)
-                CheckedListBox2.SetItemCheckState(4, 0)
+                CheckedListBox2.SetItemCheckState(0, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(1, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(2, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(3, CheckState.Checked)
+                CheckedListBox2.SetItemCheckState(4, CheckState.Unchecked)
             Case 4
-                CheckedListBox2.SetItemCheckState(0, 0)
-                CheckedListBox2.SetItemCheckState(1, 0)
-                CheckedListBox2.SetItemCheckState(2, 0)
-                CheckedListBox2.SetItemCheckState(3, 0)
-                CheckedListBox2.SetItemCheckState(4, 1)
+                CheckedListBox2.SetItemCheckState(0, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(1, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(2, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(3, CheckState.Unchecked)
+                CheckedListBox2.SetItemCheckState(4, CheckState.Checked)
         End Select
 
     End Sub
