@@ -26,7 +26,7 @@ Public Class SuccsFileSave
                 If IsNothing(Fm) = False Then
                     '拡張子とファイル名を分離
                     CoeffCom.FileName(Fm, fb)
-                    Fw = fb & ".wal" ' ｛"w""a""l"｝
+                    Fw = fb & ".wal"
 
                     ' Any existing companion file with this name is deleted before DfileOut writes
                     ' Fm and Fw.

@@ -15,7 +15,7 @@ Public Class Succsmenu
 
       InitializeComponent()
 
-      '''''InitializeComponent() 呼び出しの後で初期化を追加します。
+      ' InitializeComponent() 呼び出しの後で初期化を追加します。
    End Sub
 
 #End Region

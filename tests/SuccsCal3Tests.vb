@@ -1,5 +1,5 @@
-' Jobs that rest on the lines mended in issues 12 and 20.
-Public Class SuccsCal3SlipTests
+' CoeffCom.GroundTemp and the latent loads of SuccsCal3's runs on the sample building.
+Public Class SuccsCal3Tests
     ' CoeffCom.GroundTemp, which period runs call every day for grounded rooms.
     <Fact>
     Public Sub SecondNodeFollowsItsOwnEntrysShtr()

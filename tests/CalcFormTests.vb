@@ -1,5 +1,5 @@
-' Runs that rest on lines mended for issues 11 and 20.
-Public Class CalcSlipTests
+' The calculation forms' 設定 and 計算継続: a session's first run, continued runs, and runs that cannot start.
+Public Class CalcFormTests
     ' The first run of a session: Albe is empty when the form loads and is read by PreCalc, and
     ' Solar must use the chosen surroundings' albedo (道路, index 1) for the months without snow.
     <Fact>
