@@ -378,14 +378,12 @@ Public Class SuccsPost2
 
         ' zeta is chosen from Hmax only while it is still 0, and later paints keep that value.
         If zeta = 0 Then
-            If zeta = 0 Then
-                If Hmax > 100 Then
-                    zeta = 1.6
-                ElseIf Hmax < 60 Then
-                    zeta = 2.66
-                Else
-                    zeta = 2
-                End If
+            If Hmax > 100 Then
+                zeta = 1.6
+            ElseIf Hmax < 60 Then
+                zeta = 2.66
+            Else
+                zeta = 2
             End If
         End If
 

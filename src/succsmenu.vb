@@ -4,10 +4,6 @@ Option Strict On
 ''' </summary>
 Public Class Succsmenu
    Inherits System.Windows.Forms.Form
-   Private Property Form2 As System.Windows.Forms.Form
-   Private Property newCalc1 As System.Windows.Forms.Form
-   Private Property Calc1 As System.Windows.Forms.Form
-   Private Property Form1 As System.Windows.Forms.Form
 #Region " Windows フォーム デザイナーによって生成されたコード "
 
    Public Sub New()

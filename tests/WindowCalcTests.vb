@@ -5,7 +5,7 @@ Public Class WindowCalcTests
         InExeDir()
         Dim shipped As String = CoeffCom.Gnfile
         CoeffCom.Gnfile = Path.GetTempFileName()
-        File.Copy("../../Calcdat/窓コード.txt", CoeffCom.Gnfile, True)
+        File.Copy(shipped, CoeffCom.Gnfile, True)
         Dim f As New windowCalc
         f.Show()
         Application.DoEvents()
